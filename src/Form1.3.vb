@@ -1,0 +1,11 @@
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
