@@ -114,7 +114,7 @@ Partial Public Class Form1
             ClearReports()
             ' Assets resolve against the process working directory, not the executable's folder.
             ' Every file named below has to be present there.
-            RootFileDirectory = System.IO.Directory.GetCurrentDirectory() & "\"
+            RootFileDirectory = System.IO.Directory.GetCurrentDirectory() & System.IO.Path.DirectorySeparatorChar
             Me.Icon = New Icon(RootFileDirectory & "GameScorer.ico")
             PrintButton.Image = Image.FromFile(RootFileDirectory & "Printer.jpg")
             SaveButton.Image = Image.FromFile(RootFileDirectory & "Save.jpg")

@@ -1,0 +1,100 @@
+Imports System.IO
+Imports System.Threading
+Imports Game_Scorer
+
+''' <summary>
+''' Runs the program as a user does: all windows on one thread, the program's files in a fresh
+''' working folder, and a timer that reads each dialog the program opens and answers it.
+''' </summary>
+Public Module Gui
+
+    ''' <summary>What each dialog showed, in the order they opened: its type and its text.</summary>
+    Public ReadOnly Seen As New List(Of String)
+    ''' <summary>What to do with the dialogs to come, in order; a dialog with none is closed.</summary>
+    Public ReadOnly Answers As New Queue(Of Action(Of Form))
+
+    Private ReadOnly Work As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly Worker As Thread = StartWorker()
+
+    Private Function StartWorker() As Thread
+        Dim GuiThread As New Thread(
+            Sub()
+                Dim Answerer As New System.Windows.Forms.Timer With {.Interval = 50}
+                AddHandler Answerer.Tick, AddressOf AnswerDialogs
+                Answerer.Start()
+                For Each Job In Work.GetConsumingEnumerable()
+                    Job()
+                Next
+            End Sub)
+        GuiThread.SetApartmentState(ApartmentState.STA)
+        GuiThread.IsBackground = True
+        GuiThread.Start()
+        Return GuiThread
+    End Function
+
+    ''' <summary>Runs a test's steps on the window thread and hands back any failure.</summary>
+    Public Sub Run(ByVal Steps As Action)
+        Dim Failure As Exception = Nothing
+        Dim Done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Steps()
+                     Catch Problem As Exception
+                         Failure = Problem
+                     End Try
+                     Done.Set()
+                 End Sub)
+        Done.Wait()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Dialog.Modal AndAlso Dialog.Visible AndAlso Answered.Add(Dialog) Then
+                Seen.Add(Dialog.GetType().Name & ": " & TextOf(Dialog))
+                If Answers.Count > 0 Then Answers.Dequeue()(Dialog)
+                If Dialog.Visible Then Dialog.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The texts a dialog shows; a message box keeps its message in a field of its own.</summary>
+    Public Function TextOf(ByVal Shown As Control) As String
+        Dim Texts As New List(Of String) From {Shown.Text}
+        Dim Message = Shown.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If Message IsNot Nothing Then Texts.Add(CStr(Message.GetValue(Shown)))
+        For Each Part As Control In Shown.Controls
+            Texts.Add(TextOf(Part))
+        Next
+        Return String.Join(" | ", Texts)
+    End Function
+
+    ''' <summary>A fresh folder holding a copy of the program's files.</summary>
+    Public Function NewFolder() As String
+        Dim Folder = Path.Combine(Path.GetTempPath(), "GameScorer" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        For Each Name In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Files"))
+            File.Copy(Name, Path.Combine(Folder, Path.GetFileName(Name)))
+        Next
+        Return Folder
+    End Function
+
+    ''' <summary>Starts the program in Folder as Sub Main does and returns its window, loaded.</summary>
+    Public Function StartProgram(ByVal Folder As String) As Form1
+        Directory.SetCurrentDirectory(Folder)
+        Seen.Clear()
+        Dim Program As New Form1
+        Program.Show()
+        Application.DoEvents()
+        Return Program
+    End Function
+
+    ''' <summary>Clicks a shown control as the mouse would.</summary>
+    Public Sub Click(ByVal Target As Control)
+        Assert.True(Target.Visible, Target.Name & " is not shown")
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+End Module
