@@ -85,8 +85,7 @@ Module ProceduresModule
         Dim Temp, Temp1 As Decimal
 
         If ChangeValid = True Then
-            ' A season with no games is skipped, and ChangeValid stays True.
-            If Seasons(ActiveSeasonNo).NoOfEvents > 0 Then
+            ' A season with no games yet still has its first rows checked.
                 Try
                     ' Also checks five rows past the last recorded game, never going past row 100.
                     ' For example, 12 games checks rows 1 to 17, and 97 games checks rows 1 to
@@ -244,7 +243,6 @@ Module ProceduresModule
                     ChangeValid = False
                     MsgBox("Amounts have to be in the range of +/- 9999.99.")
                 End Try
-            End If
         End If
 
     End Sub

@@ -14,7 +14,7 @@ Public Module Gui
     Public ReadOnly Answers As New Queue(Of Action(Of Form))
 
     Private ReadOnly Work As New System.Collections.Concurrent.BlockingCollection(Of Action)
-    Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly OpenFor As New Dictionary(Of Form, Integer)
     Private ReadOnly Worker As Thread = StartWorker()
 
     Private Function StartWorker() As Thread
@@ -49,12 +49,28 @@ Public Module Gui
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
+    ''' <summary>
+    ''' A dialog is read and answered once it has been open for a few ticks, when it has finished
+    ''' loading, as a user would wait for it.
+    ''' </summary>
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Dialog.Modal AndAlso Dialog.Visible AndAlso Answered.Add(Dialog) Then
-                Seen.Add(Dialog.GetType().Name & ": " & TextOf(Dialog))
-                If Answers.Count > 0 Then Answers.Dequeue()(Dialog)
-                If Dialog.Visible Then Dialog.DialogResult = DialogResult.Cancel
+            If Dialog.Modal AndAlso Dialog.Visible Then
+                Dim Ticks As Integer
+                OpenFor.TryGetValue(Dialog, Ticks)
+                OpenFor(Dialog) = Ticks + 1
+                If Ticks = 4 Then
+                    Seen.Add(Dialog.GetType().Name & ": " & TextOf(Dialog))
+                    If Answers.Count > 0 Then
+                        Answers.Dequeue()(Dialog)
+                    Else
+                        Dialog.DialogResult = DialogResult.Cancel
+                    End If
+                ElseIf Ticks = 40 Then
+                    ' An answer that left the dialog open: close it, so that the test fails, not hangs.
+                    Seen.Add("Still open: " & TextOf(Dialog))
+                    Dialog.DialogResult = DialogResult.Cancel
+                End If
             End If
         Next
     End Sub
@@ -70,6 +86,13 @@ Public Module Gui
         Return String.Join(" | ", Texts)
     End Function
 
+    ''' <summary>Types a file name into a file dialog's name box and presses its Open button.</summary>
+    Public Sub ChooseFile(ByVal Chooser As FileDialog, ByVal Name As String)
+        Dim Part = Function(Field As String) GetType(FileDialog).GetField(Field, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Chooser)
+        CType(Part("fileNameComboBox"), ComboBox).Text = Name
+        Click(CType(Part("openSaveButton"), Button))
+    End Sub
+
     ''' <summary>A fresh folder holding a copy of the program's files.</summary>
     Public Function NewFolder() As String
         Dim Folder = Path.Combine(Path.GetTempPath(), "GameScorer" & Guid.NewGuid().ToString("N"))
@@ -83,6 +106,8 @@ Public Module Gui
     ''' <summary>Starts the program in Folder as Sub Main does and returns its window, loaded.</summary>
     Public Function StartProgram(ByVal Folder As String) As Form1
         Directory.SetCurrentDirectory(Folder)
+        ' A new process starts with no folder set, so the licence check reads the working folder.
+        RootFileDirectory = Nothing
         Seen.Clear()
         Dim Program As New Form1
         Program.Show()
