@@ -103,6 +103,20 @@ Public Module Gui
         Return Folder
     End Function
 
+    ''' <summary>
+    ''' Writes season file Number in the working folder as the program's Save does, one encoded
+    ''' record a line: its title, the ten player names, then each game's place and amounts.
+    ''' </summary>
+    Public Sub WriteSeason(ByVal Number As Integer, ByVal Players As String, ByVal ParamArray Games() As String)
+        FileOpen(9, "SeasonFile" & Number & ".dat", OpenMode.Output)
+        PrintLine(9, EncryptString("1,Season " & Number & ",2026,,n,"))
+        PrintLine(9, EncryptString("2," & Players & New String(","c, 11 - Players.Split(","c).Length)))
+        For Each Game In Games
+            PrintLine(9, EncryptString("3," & DateOnly(New Date(2026, 1, 2)) & "," & Game & New String(","c, 12 - Game.Split(","c).Length)))
+        Next
+        FileClose(9)
+    End Sub
+
     ''' <summary>Starts the program in Folder as Sub Main does and returns its window, loaded.</summary>
     Public Function StartProgram(ByVal Folder As String) As Form1
         Directory.SetCurrentDirectory(Folder)
