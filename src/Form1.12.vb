@@ -181,6 +181,7 @@ Partial Public Class Form1
     Private Sub LicenceButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LicenceButton.Click
 
         Try
+            LicenceButtonPressed = True
             Dim EnterLicence As New Licence
             ' The dialog is modal, so ValidLicence is read only after it closes.
             EnterLicence.ShowDialog()

@@ -129,6 +129,26 @@ Public Module Gui
         Return Program
     End Function
 
+    ''' <summary>
+    ''' Clicks, with the real mouse, the middle of Target's place in the window Title of another
+    ''' process, scaled as that window was from its designed size.
+    ''' </summary>
+    Public Sub ClickInWindow(ByVal Title As String, ByVal Target As Control)
+        Dim Window = Xdotool("search --sync --onlyvisible --name ""^" & Title & "$""").Split(CChar(vbLf))(0)
+        Dim Size = Xdotool("getwindowgeometry --shell " & Window).Split(CChar(vbLf)).Where(Function(Line) Line.Contains("=")).ToDictionary(Function(Line) Line.Split("="c)(0), Function(Line) CInt(Line.Split("="c)(1)))
+        Dim Designed = Target.FindForm().ClientSize
+        ' The window is found as soon as it is mapped; give it time to draw its controls.
+        Threading.Thread.Sleep(1000)
+        Xdotool("mousemove --window " & Window & " " & (Target.Left + Target.Width \ 2) * Size("WIDTH") \ Designed.Width & " " & (Target.Top + Target.Height \ 2) * Size("HEIGHT") \ Designed.Height & " click 1")
+    End Sub
+
+    Private Function Xdotool(ByVal Arguments As String) As String
+        Dim Tool = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Output = Tool.StandardOutput.ReadToEnd()
+        Tool.WaitForExit()
+        Return Output.Trim()
+    End Function
+
     ''' <summary>Clicks a shown control as the mouse would.</summary>
     Public Sub Click(ByVal Target As Control)
         Assert.True(Target.Visible, Target.Name & " is not shown")
