@@ -485,6 +485,9 @@ Partial Public Class Form1
         ClearUpdate()
         ClearReportArea()
         ClearReports()
+        ' Mono repaints the places of the controls just hidden on its next pass; letting that
+        ' pass run first keeps it from painting over the report.
+        Application.DoEvents()
         DisplayReports()
 
     End Sub

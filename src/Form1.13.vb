@@ -187,6 +187,8 @@ Partial Public Class Form1
         If GameMode = "Update" Then
             DisplayUpdate()
         Else
+            ' As in ReportsButton_Click: Mono's repaint of the hidden controls runs first.
+            Application.DoEvents()
             DisplayReports()
         End If
     End Sub
@@ -212,6 +214,8 @@ Partial Public Class Form1
         If GameMode = "Update" Then
             DisplayUpdate()
         Else
+            ' As in ReportsButton_Click: Mono's repaint of the hidden controls runs first.
+            Application.DoEvents()
             DisplayReports()
         End If
     End Sub

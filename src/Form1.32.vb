@@ -375,6 +375,8 @@ Partial Public Class Form1
             HelpWindow = New HelpForm
             HelpWindow.ShowDialog()
             If GameMode = "Reports" Then
+                ' Mono repaints where the help window was; that runs first, or it covers the report.
+                Application.DoEvents()
                 DisplayReports()
             End If
 
