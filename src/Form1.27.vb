@@ -979,11 +979,10 @@ Partial Public Class Form1
                 ' standard deviation by the shortcut formula sqrt((sum of squares - total^2 / n) /
                 ' (n - 1)). Example with 2, 4, 6: 56 - 144 / 3 = 8, 8 / 2 = 4, result 2.
                 sumValue = sumValue * sumValue
-                ' The standard deviation is only assigned when the squared total is above zero and
-                ' the numerator is positive. A single score gives a numerator of 0, so the
+                ' The standard deviation is only assigned when the numerator is positive. A single score gives a numerator of 0, so the
                 ' division by n - 1 = 0 is never reached. Identical scores also give 0 and are
-                ' skipped. A player whose scores total zero is skipped even when the scores vary.
-                If sumValue > 0 And tempNo - (sumValue / Player1Count) > 0 Then ReportDetails(1).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player1Count)) / (Player1Count - 1))
+                ' skipped.
+                If tempNo - (sumValue / Player1Count) > 0 Then ReportDetails(1).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player1Count)) / (Player1Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -994,7 +993,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(2).PlayerAmounts(i) * ReportDetails(2).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player2Count) > 0 Then ReportDetails(2).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player2Count)) / (Player2Count - 1))
+                If tempNo - (sumValue / Player2Count) > 0 Then ReportDetails(2).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player2Count)) / (Player2Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1005,7 +1004,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(3).PlayerAmounts(i) * ReportDetails(3).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player3Count) > 0 Then ReportDetails(3).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player3Count)) / (Player3Count - 1))
+                If tempNo - (sumValue / Player3Count) > 0 Then ReportDetails(3).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player3Count)) / (Player3Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1016,7 +1015,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(4).PlayerAmounts(i) * ReportDetails(4).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player4Count) > 0 Then ReportDetails(4).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player4Count)) / (Player4Count - 1))
+                If tempNo - (sumValue / Player4Count) > 0 Then ReportDetails(4).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player4Count)) / (Player4Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1027,7 +1026,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(5).PlayerAmounts(i) * ReportDetails(5).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player5Count) > 0 Then ReportDetails(5).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player5Count)) / (Player5Count - 1))
+                If tempNo - (sumValue / Player5Count) > 0 Then ReportDetails(5).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player5Count)) / (Player5Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1038,7 +1037,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(6).PlayerAmounts(i) * ReportDetails(6).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player6Count) > 0 Then ReportDetails(6).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player6Count)) / (Player6Count - 1))
+                If tempNo - (sumValue / Player6Count) > 0 Then ReportDetails(6).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player6Count)) / (Player6Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1049,7 +1048,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(7).PlayerAmounts(i) * ReportDetails(7).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player7Count) > 0 Then ReportDetails(7).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player7Count)) / (Player7Count - 1))
+                If tempNo - (sumValue / Player7Count) > 0 Then ReportDetails(7).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player7Count)) / (Player7Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1060,7 +1059,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(8).PlayerAmounts(i) * ReportDetails(8).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player8Count) > 0 Then ReportDetails(8).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player8Count)) / (Player8Count - 1))
+                If tempNo - (sumValue / Player8Count) > 0 Then ReportDetails(8).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player8Count)) / (Player8Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1071,7 +1070,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(9).PlayerAmounts(i) * ReportDetails(9).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player9Count) > 0 Then ReportDetails(9).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player9Count)) / (Player9Count - 1))
+                If tempNo - (sumValue / Player9Count) > 0 Then ReportDetails(9).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player9Count)) / (Player9Count - 1))
             End If
             sumValue = 0
             tempNo = 0
@@ -1082,7 +1081,7 @@ Partial Public Class Form1
                     tempNo = tempNo + (ReportDetails(10).PlayerAmounts(i) * ReportDetails(10).PlayerAmounts(i))
                 Next
                 sumValue = sumValue * sumValue
-                If sumValue > 0 And tempNo - (sumValue / Player10Count) > 0 Then ReportDetails(10).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player10Count)) / (Player10Count - 1))
+                If tempNo - (sumValue / Player10Count) > 0 Then ReportDetails(10).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player10Count)) / (Player10Count - 1))
             End If
 
             ' The range covers all four statistics of all ten slots. It starts from 0 on both

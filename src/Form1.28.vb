@@ -1039,7 +1039,7 @@ Partial Public Class Form1
                 ' With one score the numerator is x² - x² = 0, so this test keeps the n - 1
                 ' divisor from being zero. Identical scores also give 0 and leave
                 ' StandardDeviation unset.
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount1)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount1)) > 0 Then
                     player(1).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount1)) / (meancount1 - 1))
                 End If
             End If
@@ -1053,7 +1053,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(2).PlayerAmounts(counta) * player(2).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount2)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount2)) > 0 Then
                     player(2).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount2)) / (meancount2 - 1))
                 End If
             End If
@@ -1065,7 +1065,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(3).PlayerAmounts(counta) * player(3).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount3)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount3)) > 0 Then
                     player(3).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount3)) / (meancount3 - 1))
                 End If
             End If
@@ -1077,7 +1077,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(4).PlayerAmounts(counta) * player(4).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount4)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount4)) > 0 Then
                     player(4).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount4)) / (meancount4 - 1))
                 End If
             End If
@@ -1089,7 +1089,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(5).PlayerAmounts(counta) * player(5).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount5)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount5)) > 0 Then
                     player(5).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount5)) / (meancount5 - 1))
                 End If
             End If
@@ -1101,7 +1101,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(6).PlayerAmounts(counta) * player(6).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount6)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount6)) > 0 Then
                     player(6).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount6)) / (meancount6 - 1))
                 End If
             End If
@@ -1113,7 +1113,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(7).PlayerAmounts(counta) * player(7).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount7)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount7)) > 0 Then
                     player(7).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount7)) / (meancount7 - 1))
                 End If
             End If
@@ -1125,7 +1125,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(8).PlayerAmounts(counta) * player(8).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount8)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount8)) > 0 Then
                     player(8).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount8)) / (meancount8 - 1))
                 End If
             End If
@@ -1137,7 +1137,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(9).PlayerAmounts(counta) * player(9).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount9)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount9)) > 0 Then
                     player(9).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount9)) / (meancount9 - 1))
                 End If
             End If
@@ -1149,7 +1149,7 @@ Partial Public Class Form1
                     samplesqtotal = samplesqtotal + (player(10).PlayerAmounts(counta) * player(10).PlayerAmounts(counta))
                 Next
                 sampletotal = sampletotal * sampletotal
-                If sampletotal > 0 And (samplesqtotal - (sampletotal / meancount10)) > 0 Then
+                If (samplesqtotal - (sampletotal / meancount10)) > 0 Then
                     player(10).StandardDeviation = Math.Sqrt((samplesqtotal - (sampletotal / meancount10)) / (meancount10 - 1))
                 End If
             End If

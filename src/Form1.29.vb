@@ -1106,9 +1106,9 @@ Partial Public Class Form1
 				' This is the sample standard deviation built from running sums: sqrt((Σx² −
 				' (Σx)²/n) / (n − 1)). For results 2, 4 and 6: Σx = 12, squared 144, Σx² = 56, 56
 				' − 144/3 = 8, 8/2 = 4, deviation 2. A single result gives a numerator of 0, so
-				' this test also keeps n − 1 = 0 out of the divisor. When the results add up to 0,
-				' or all results are equal, StandardDeviation is not assigned here.
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player1Number) > 0) Then
+				' this test also keeps n − 1 = 0 out of the divisor. When all results are equal,
+				' StandardDeviation is not assigned here.
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player1Number) > 0) Then
 					Player1Details(1).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player1Number) / (Player1Number - 1))
 				End If
 			End If
@@ -1122,7 +1122,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(2).PlayerAmounts(j) * Player1Details(2).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player2Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player2Number) > 0) Then
 					Player1Details(2).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player2Number) / (Player2Number - 1))
 				End If
 			End If
@@ -1136,7 +1136,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(3).PlayerAmounts(j) * Player1Details(3).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player3Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player3Number) > 0) Then
 					Player1Details(3).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player3Number) / (Player3Number - 1))
 				End If
 			End If
@@ -1150,7 +1150,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(4).PlayerAmounts(j) * Player1Details(4).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player4Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player4Number) > 0) Then
 					Player1Details(4).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player4Number) / (Player4Number - 1))
 				End If
 			End If
@@ -1164,7 +1164,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(5).PlayerAmounts(j) * Player1Details(5).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player5Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player5Number) > 0) Then
 					Player1Details(5).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player5Number) / (Player5Number - 1))
 				End If
 			End If
@@ -1178,7 +1178,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(6).PlayerAmounts(j) * Player1Details(6).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player6Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player6Number) > 0) Then
 					Player1Details(6).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player6Number) / (Player6Number - 1))
 				End If
 			End If
@@ -1192,7 +1192,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(7).PlayerAmounts(j) * Player1Details(7).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player7Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player7Number) > 0) Then
 					Player1Details(7).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player7Number) / (Player7Number - 1))
 				End If
 			End If
@@ -1206,7 +1206,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(8).PlayerAmounts(j) * Player1Details(8).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player8Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player8Number) > 0) Then
 					Player1Details(8).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player8Number) / (Player8Number - 1))
 				End If
 			End If
@@ -1220,7 +1220,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(9).PlayerAmounts(j) * Player1Details(9).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player9Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player9Number) > 0) Then
 					Player1Details(9).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player9Number) / (Player9Number - 1))
 				End If
 			End If
@@ -1234,7 +1234,7 @@ Partial Public Class Form1
 					Standard_Deviation_Temp2 += Player1Details(10).PlayerAmounts(j) * Player1Details(10).PlayerAmounts(j)
 				Next
 				Standard_Deviation_Temp1 = Standard_Deviation_Temp1 * Standard_Deviation_Temp1
-				If (Standard_Deviation_Temp1 > 0) And ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player10Number) > 0) Then
+				If ((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player10Number) > 0) Then
 					Player1Details(10).StandardDeviation = Math.Sqrt((Standard_Deviation_Temp2 - Standard_Deviation_Temp1 / Player10Number) / (Player10Number - 1))
 				End If
 			End If
@@ -1439,7 +1439,7 @@ Partial Public Class Form1
 				e.Graphics.DrawEllipse(PieChartLine, 750, 320, 150, 150)
 				e.Graphics.DrawString("Standard Deviation", ContentFont, BlackBrush, 765, 480)
 				ChartTotal = 0
-				' Players with a single result, or results that add up to zero, have no deviation
+				' Players with a single result, or results that are all equal, have no deviation
 				' assigned above and add nothing to this total.
 				For i = 1 To PlayersFound Step 1
 					If Player1Details(i).StandardDeviation < 0 Then

@@ -266,10 +266,10 @@ Partial Public Class Form1
             amount = Int(HighAmount) + 1 'this is for title (usefull)
             DifferAmount = amount + (IntervalAmount * -1)
 
-            ' Band width is one more than a tenth of the span, so ten bands always reach past the
-            ' top score. Example: scores 0 to 37 give IntervalAmount -1, amount 38, span 39 and
-            ' width 4, so the bands start at -1, 3, 7 and so on up to 35.
-            DifferFreq = Int(DifferAmount / 10) + 1
+            ' Band width is one more than a ninth of the span, so the nine bands drawn always reach
+            ' past the top score. Example: scores 0 to 37 give IntervalAmount -1, amount 38, span 39
+            ' and width 5, so the bands start at -1, 4, 9 and so on up to 39.
+            DifferFreq = Int(DifferAmount / 9) + 1
             'you use 10 for all because variables are used by reference
             amount = IntervalAmount + (DifferFreq * 9)
 

@@ -1042,7 +1042,7 @@ Module ReportProcedures
 					' by n − 1 = 0. Equal scores also give 0 and leave the deviation at its
 					' default. Worked example for 2, 4, 6: Σx = 12, Σx² = 56, 144 / 3 = 48, (56 −
 					' 48) / 2 = 4, so the deviation is 2.
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P1ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P1ValueNo)) > 0 Then
 						ReportArray(1).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P1ValueNo)) / (P1ValueNo - 1))
 					End If
 				End If
@@ -1054,7 +1054,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(2).PlayerAmounts(Incrementd) * ReportArray(2).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P2ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P2ValueNo)) > 0 Then
 						ReportArray(2).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P2ValueNo)) / (P2ValueNo - 1))
 					End If
 				End If
@@ -1066,7 +1066,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(3).PlayerAmounts(Incrementd) * ReportArray(3).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P3ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P3ValueNo)) > 0 Then
 						ReportArray(3).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P3ValueNo)) / (P3ValueNo - 1))
 					End If
 				End If
@@ -1078,7 +1078,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(4).PlayerAmounts(Incrementd) * ReportArray(4).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P4ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P4ValueNo)) > 0 Then
 						ReportArray(4).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P4ValueNo)) / (P4ValueNo - 1))
 					End If
 				End If
@@ -1090,7 +1090,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(5).PlayerAmounts(Incrementd) * ReportArray(5).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P5ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P5ValueNo)) > 0 Then
 						ReportArray(5).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P5ValueNo)) / (P5ValueNo - 1))
 					End If
 				End If
@@ -1102,7 +1102,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(6).PlayerAmounts(Incrementd) * ReportArray(6).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P6ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P6ValueNo)) > 0 Then
 						ReportArray(6).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P6ValueNo)) / (P6ValueNo - 1))
 					End If
 				End If
@@ -1114,7 +1114,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(7).PlayerAmounts(Incrementd) * ReportArray(7).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P7ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P7ValueNo)) > 0 Then
 						ReportArray(7).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P7ValueNo)) / (P7ValueNo - 1))
 					End If
 				End If
@@ -1126,7 +1126,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(8).PlayerAmounts(Incrementd) * ReportArray(8).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P8ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P8ValueNo)) > 0 Then
 						ReportArray(8).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P8ValueNo)) / (P8ValueNo - 1))
 					End If
 				End If
@@ -1138,7 +1138,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(9).PlayerAmounts(Incrementd) * ReportArray(9).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P9ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P9ValueNo)) > 0 Then
 						ReportArray(9).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P9ValueNo)) / (P9ValueNo - 1))
 					End If
 				End If
@@ -1150,7 +1150,7 @@ Module ReportProcedures
 						MySquaredTotal = MySquaredTotal + (ReportArray(10).PlayerAmounts(Incrementd) * ReportArray(10).PlayerAmounts(Incrementd))
 					Next Incrementd
 					SubTotal = SubTotal * SubTotal
-					If SubTotal > 0 And (MySquaredTotal - (SubTotal / P10ValueNo)) > 0 Then
+					If (MySquaredTotal - (SubTotal / P10ValueNo)) > 0 Then
 						ReportArray(10).StandardDeviation = System.Math.Sqrt((MySquaredTotal - (SubTotal / P10ValueNo)) / (P10ValueNo - 1))
 					End If
 				End If

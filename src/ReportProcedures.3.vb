@@ -980,7 +980,7 @@ Partial Module ReportProcedures
                 ' With a single amount, the sum of squares equals the squared total, so the
                 ' numerator is 0 and this test fails. The n - 1 = 0 divisor is never reached, and
                 ' StandardDeviation is not assigned for that player.
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player1Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player1Count)) > 0 Then
                     ' This is the sample standard deviation, sqrt((sum of squares - squared total
                     ' / n) / (n - 1)). Example: amounts 2, 4, 6 give a sum of squares of 56 and
                     ' 144 / 3 = 48, so sqrt(8 / 2) = 2. The sums stay in Decimal and only the
@@ -997,7 +997,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(2).PlayerAmounts(Counter2) * PlayersDetails(2).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player2Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player2Count)) > 0 Then
                     PlayersDetails(2).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player2Count)) / (Player2Count - 1))))
                 End If
             End If
@@ -1010,7 +1010,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(3).PlayerAmounts(Counter2) * PlayersDetails(3).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player3Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player3Count)) > 0 Then
                     PlayersDetails(3).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player3Count)) / (Player3Count - 1))))
                 End If
             End If
@@ -1023,7 +1023,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(4).PlayerAmounts(Counter2) * PlayersDetails(4).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player4Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player4Count)) > 0 Then
                     PlayersDetails(4).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player4Count)) / (Player4Count - 1))))
                 End If
             End If
@@ -1036,7 +1036,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(5).PlayerAmounts(Counter2) * PlayersDetails(5).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player5Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player5Count)) > 0 Then
                     PlayersDetails(5).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player5Count)) / (Player5Count - 1))))
                 End If
             End If
@@ -1049,7 +1049,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(6).PlayerAmounts(Counter2) * PlayersDetails(6).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player6Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player6Count)) > 0 Then
                     PlayersDetails(6).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player6Count)) / (Player6Count - 1))))
                 End If
             End If
@@ -1062,7 +1062,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(7).PlayerAmounts(Counter2) * PlayersDetails(7).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player7Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player7Count)) > 0 Then
                     PlayersDetails(7).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player7Count)) / (Player7Count - 1))))
                 End If
             End If
@@ -1075,7 +1075,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(8).PlayerAmounts(Counter2) * PlayersDetails(8).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player8Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player8Count)) > 0 Then
                     PlayersDetails(8).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player8Count)) / (Player8Count - 1))))
                 End If
             End If
@@ -1088,7 +1088,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(9).PlayerAmounts(Counter2) * PlayersDetails(9).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player9Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player9Count)) > 0 Then
                     PlayersDetails(9).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player9Count)) / (Player9Count - 1))))
                 End If
             End If
@@ -1101,7 +1101,7 @@ Partial Module ReportProcedures
                     SumOfSquares1 = SumOfSquares1 + PlayersDetails(10).PlayerAmounts(Counter2) * PlayersDetails(10).PlayerAmounts(Counter2)
                 Next Counter2
                 SumOfAmounts1 = SumOfAmounts1 * SumOfAmounts1
-                If SumOfAmounts1 > 0 And (SumOfSquares1 - (SumOfAmounts1 / Player10Count)) > 0 Then
+                If (SumOfSquares1 - (SumOfAmounts1 / Player10Count)) > 0 Then
                     PlayersDetails(10).StandardDeviation = CDec(Math.Sqrt(CDbl((SumOfSquares1 - (SumOfAmounts1 / Player10Count)) / (Player10Count - 1))))
                 End If
             End If

@@ -1031,14 +1031,13 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player1Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player1Counter)) > 0) Then
                     ' This is the sample standard deviation formula, sqrt((sum of squares - square
                     ' of sum / n) / (n - 1)). Example: amounts 2, 4 and 6 give (56 - 144 / 3) / 2
                     ' = 4, so the deviation is 2. When all amounts are equal, including the
                     ' single-amount case, the numerator is 0. The guard then skips the division by
                     ' n - 1, which would be 0 for one amount, and leaves the deviation at 0. The
-                    ' guard also keeps a zero or negative value from reaching Sqrt. A player whose
-                    ' amounts sum to 0 keeps a deviation of 0 as well. Sqrt works on Double, so
+                    ' guard also keeps a zero or negative value from reaching Sqrt. Sqrt works on Double, so
                     ' the Decimal value is converted before the root is taken.
                     PlayerData(1).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player1Counter)) / (Player1Counter - 1))
                 End If
@@ -1057,7 +1056,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player2Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player2Counter)) > 0) Then
                     PlayerData(2).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player2Counter)) / (Player2Counter - 1))
                 End If
             End If
@@ -1074,7 +1073,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player3Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player3Counter)) > 0) Then
                     PlayerData(3).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player3Counter)) / (Player3Counter - 1))
                 End If
             End If
@@ -1091,7 +1090,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player4Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player4Counter)) > 0) Then
                     PlayerData(4).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player4Counter)) / (Player4Counter - 1))
                 End If
             End If
@@ -1108,7 +1107,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player5Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player5Counter)) > 0) Then
                     PlayerData(5).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player5Counter)) / (Player5Counter - 1))
                 End If
             End If
@@ -1125,7 +1124,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player6Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player6Counter)) > 0) Then
                     PlayerData(6).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player6Counter)) / (Player6Counter - 1))
                 End If
             End If
@@ -1142,7 +1141,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player7Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player7Counter)) > 0) Then
                     PlayerData(7).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player7Counter)) / (Player7Counter - 1))
                 End If
             End If
@@ -1159,7 +1158,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player8Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player8Counter)) > 0) Then
                     PlayerData(8).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player8Counter)) / (Player8Counter - 1))
                 End If
             End If
@@ -1176,7 +1175,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player9Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player9Counter)) > 0) Then
                     PlayerData(9).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player9Counter)) / (Player9Counter - 1))
                 End If
             End If
@@ -1193,7 +1192,7 @@ Partial Module ReportProcedures
                 'square the sum of the array
                 SquareSum = SquareSum * SquareSum
                 'check for negative square roots
-                If SquareSum > 0 And ((SquareofSum - (SquareSum / Player10Counter)) > 0) Then
+                If ((SquareofSum - (SquareSum / Player10Counter)) > 0) Then
                     PlayerData(10).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player10Counter)) / (Player10Counter - 1))
                 End If
             End If

@@ -147,15 +147,15 @@ Partial Module ReportProcedures
                             CDbl(DistributionArray(Counter).HingeUpper - DistributionArray(Counter).HingeLower) * 1.5)
 
                     ListCounter = 0
-                    ' The lower whisker is the smallest value strictly above the lower fence.
-                    Do While ValuesArray(ListCounter) <= DistributionArray(Counter).FenceLower
+                    ' The lower whisker is the smallest value on or above the lower fence.
+                    Do While ValuesArray(ListCounter) < DistributionArray(Counter).FenceLower
                         ListCounter = ListCounter + 1
                     Loop
                     DistributionArray(Counter).WhiskerLower = ValuesArray(ListCounter)
 
                     ListCounter = CInt(DistributionArray(Counter).NoOfEvents - 1)
-                    ' The upper whisker is the largest value strictly below the upper fence.
-                    Do While ValuesArray(ListCounter) >= DistributionArray(Counter).FenceUpper
+                    ' The upper whisker is the largest value on or below the upper fence.
+                    Do While ValuesArray(ListCounter) > DistributionArray(Counter).FenceUpper
                         ListCounter = ListCounter - 1
                     Loop
                     DistributionArray(Counter).WhiskerUpper = ValuesArray(ListCounter)
@@ -496,20 +496,15 @@ Partial Module ReportProcedures
                     ' Amounts beyond the whiskers are marked with a red x.
                     For ListCounter = 1 To CInt(DistributionArray(Counter).NoOfEvents)
 
+                        ' Outliers take the same value-to-pixel mapping as the box, for either sign.
                         If DistributionArray(Counter).PlayerAmounts(ListCounter) > DistributionArray(Counter).WhiskerUpper Then
 
-                            If DistributionArray(Counter).PlayerAmounts(ListCounter) < 0 Then
-                                DistributionArray(Counter).PlayerAmounts(ListCounter) = DistributionArray(Counter).PlayerAmounts(ListCounter) * -1
-                            End If
                             UnitsToZero = CDec(YZeroGraph - (YSingleIntervalGraph / ScaleInterval) * DistributionArray(Counter).PlayerAmounts(ListCounter))
                             GraphicsChart.DrawString("x", SubTitleFont, RedBrush, MidExtreme + 5, UnitsToZero - 7)
                         End If
 
                         If DistributionArray(Counter).PlayerAmounts(ListCounter) < DistributionArray(Counter).WhiskerLower Then
-                            If DistributionArray(Counter).PlayerAmounts(ListCounter) < 0 Then
-                                DistributionArray(Counter).PlayerAmounts(ListCounter) = DistributionArray(Counter).PlayerAmounts(ListCounter) * -1
-                            End If
-                            UnitsToZero = CDec(YZeroGraph + (YSingleIntervalGraph / ScaleInterval) * DistributionArray(Counter).PlayerAmounts(ListCounter))
+                            UnitsToZero = CDec(YZeroGraph - (YSingleIntervalGraph / ScaleInterval) * DistributionArray(Counter).PlayerAmounts(ListCounter))
                             GraphicsChart.DrawString("x", SubTitleFont, RedBrush, MidExtreme - 5, UnitsToZero - 12)
                         End If
 

@@ -187,12 +187,13 @@ Partial Module ReportProcedures
             Next
 
             ' Classes start one below the floor of the lowest amount. With amounts 0 to 45: BaseX
-            ' = -1, TrueX = 46, ClassBar = 47, Interval = Int(4.7) + 1 = 5. Because Interval
-            ' exceeds ClassBar / 10, ten classes reach BaseX + 50 = 49, past the highest amount.
+            ' = -1, TrueX = 46, ClassBar = 47, Interval = Int(5.2) + 1 = 6. Because Interval
+            ' exceeds ClassBar / 9, the nine classes drawn reach BaseX + 54 = 53, past the highest
+            ' amount.
             BaseX = Int(LowPoint) - 1
             TrueX = Int(HighPoint) + 1
             ClassBar = TrueX + (BaseX * -1)
-            Interval = Int(ClassBar / 10) + 1
+            Interval = Int(ClassBar / 9) + 1
             TrueX = BaseX + (Interval * 9)
 
             ' X of the frequency axis and of the first class tick. Later ticks are X = 74 px
@@ -243,6 +244,22 @@ Partial Module ReportProcedures
             ' Baseline of the chart. The bottom tick is here, and 14 ticks of 20 px reach the top
             ' tick at 251.
             YinScreen = 531
+
+            ' Reset so the loop below counts the players again as it moves them.
+            NoOfPlayers = 0
+
+            ' Moves each named player down to the next slot from 1, so curve N is drawn with
+            ' IntervalColour(N) and matches its legend row.
+            For Counter = 1 To 10
+                If Table(Counter).PlayerName <> "" Then
+                    NoOfPlayers += 1
+                    Table(NoOfPlayers).PlayerName = Table(Counter).PlayerName
+                    For SubCounter = 0 To 9
+                        Table(NoOfPlayers).ClassIntervals(SubCounter) = Table(Counter).ClassIntervals(SubCounter)
+                    Next
+                    Table(NoOfPlayers).NoOfModes = Table(Counter).NoOfModes
+                End If
+            Next
 
             'To draw box
             GraphicsChart.FillRectangle(WhiteColour, 80, 200, 752, 392)
@@ -318,25 +335,6 @@ Partial Module ReportProcedures
                 GraphicsChart.FillRectangle(BlackColour, 130, YinScreen, 668, 2)
 
                 X = 74
-                ' Reset so the loop below counts the players again as it moves them.
-                NoOfPlayers = 0
-
-                ' Moves each named player down to the next slot from 1, so curve N is drawn with
-                ' IntervalColour(N).
-                For Counter = 1 To 10
-                    If Table(Counter).PlayerName <> "" Then
-                        NoOfPlayers += 1
-                        Table(NoOfPlayers).PlayerName = Table(Counter).PlayerName
-                        For SubCounter = 0 To 9
-                            Table(NoOfPlayers).ClassIntervals(SubCounter) = Table(Counter).ClassIntervals(SubCounter)
-                        Next
-                        Table(NoOfPlayers).NoOfModes = Table(Counter).NoOfModes
-                        For SubCounter = 0 To Table(Counter).NoOfModes
-                            Table(NoOfPlayers).ModalAmounts(SubCounter) = Table(Counter).ModalAmounts(SubCounter)
-                            Table(NoOfPlayers).ModalFrequencies(SubCounter) = Table(Counter).ModalFrequencies(SubCounter)
-                        Next
-                    End If
-                Next
 
                 ' Ten ticks mark the edges of nine class columns, and only the nine gaps get a
                 ' range label.
