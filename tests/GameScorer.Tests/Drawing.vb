@@ -62,9 +62,9 @@ Public Module Drawing
         Return Found
     End Function
 
-    ''' <summary>How many points of the chart area, left of the legend, are of Colour.</summary>
+    ''' <summary>How many points of Picture are of Colour.</summary>
     Public Function Count(ByVal Picture As Bitmap, ByVal Colour As Color) As Integer
-        Return Runs(Picture, Colour).Sum(Function(Run) Enumerable.Range(Run.Left, Run.Width).Sum(Function(X) Enumerable.Range(Run.Top, Run.Height).Count(Function(Y) Picture.GetPixel(X, Y).ToArgb() = Colour.ToArgb())))
+        Return Enumerable.Range(0, Picture.Width).Sum(Function(X) Enumerable.Range(0, Picture.Height).Count(Function(Y) Picture.GetPixel(X, Y).ToArgb() = Colour.ToArgb()))
     End Function
 
 End Module

@@ -138,4 +138,21 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReportsFromTheUpdateScreenShowWhole()
+        Gui.Run(Sub()
+                    Dim Program = StartWithSeasons()
+                    Gui.Click(Program.ReportsButton)
+                    For Pass = 1 To 10
+                        Threading.Thread.Sleep(50)
+                        Application.DoEvents()
+                    Next
+                    ' What the screen shows of report 2's white page, where the grid boxes were.
+                    Using Screen As New Bitmap(740, 380), Capture = Graphics.FromImage(Screen)
+                        Capture.CopyFromScreen(Program.PointToScreen(New Point(86, 206)), Point.Empty, Screen.Size)
+                        Assert.Equal(0, Count(Screen, Program.BackColor))
+                    End Using
+                End Sub)
+    End Sub
+
 End Class
