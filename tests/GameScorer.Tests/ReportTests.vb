@@ -77,8 +77,8 @@ Public Class ReportTests
                     Dim Program = StartWithSeasons()
                     Gui.Click(Program.DownArrow)
                     Dim Drawn = DrawnReport(Program, 5)
-                    Dim Slice = Function(Colour As Color) Enumerable.Range(640, 150).Sum(Function(X) Enumerable.Range(320, 150).Count(Function(Y) Drawn.GetPixel(X, Y).ToArgb() = Colour.ToArgb()))
-                    Dim Ann = Slice(Color.Red), Bob = Slice(Color.Blue), Cy = Slice(Color.Green)
+                    Dim Pie = Drawn.Clone(New Rectangle(640, 320, 150, 150), Drawn.PixelFormat)
+                    Dim Ann = Count(Pie, Color.Red), Bob = Count(Pie, Color.Blue), Cy = Count(Pie, Color.Green)
                     Assert.InRange(Ann / (Ann + Bob + Cy), 7.66 / 24.92 - 0.02, 7.66 / 24.92 + 0.02)
                 End Sub)
     End Sub
