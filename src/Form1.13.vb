@@ -252,6 +252,8 @@ Partial Public Class Form1
             HallOfFameLogo.Visible = False
             WinPicture.Visible = False
             LossPicture.Visible = False
+            ' As in ReportsButton_Click: Mono's repaint of the hidden controls runs first.
+            Application.DoEvents()
             If ReportNo = 1 Then
                 ClearReportArea()
                 DisplayReport1()
@@ -329,6 +331,8 @@ Partial Public Class Form1
             HallOfFameLogo.Visible = False
             WinPicture.Visible = False
             LossPicture.Visible = False
+            ' As in ReportsButton_Click: Mono's repaint of the hidden controls runs first.
+            Application.DoEvents()
             If ReportNo = 1 Then
                 ClearReportArea()
                 DisplayReport1()

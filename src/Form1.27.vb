@@ -979,9 +979,9 @@ Partial Public Class Form1
                 ' standard deviation by the shortcut formula sqrt((sum of squares - total^2 / n) /
                 ' (n - 1)). Example with 2, 4, 6: 56 - 144 / 3 = 8, 8 / 2 = 4, result 2.
                 sumValue = sumValue * sumValue
-                ' The standard deviation is only assigned when the numerator is positive. A single score gives a numerator of 0, so the
-                ' division by n - 1 = 0 is never reached. Identical scores also give 0 and are
-                ' skipped.
+                ' The standard deviation is only assigned when the numerator is positive. A single
+                ' score gives a numerator of 0, so the division by n - 1 = 0 is never reached.
+                ' Identical scores also give 0 and are skipped.
                 If tempNo - (sumValue / Player1Count) > 0 Then ReportDetails(1).StandardDeviation = Math.Sqrt((tempNo - (sumValue / Player1Count)) / (Player1Count - 1))
             End If
             sumValue = 0

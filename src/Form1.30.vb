@@ -181,18 +181,18 @@ Partial Public Class Form1
                     'Find the lower whisker
                     Counter2 = 0
                     ' Fences sit 1.5 times the hinge spread beyond each hinge, so hinges 10 and 20
-                    ' give fences -5 and 35. The lower whisker is the smallest sorted value
-                    ' strictly above the lower fence.
-                    Do Until templist(Counter2) > ReportData(i).FenceLower
+                    ' give fences -5 and 35. The lower whisker is the smallest sorted value on
+                    ' or above the lower fence.
+                    Do Until templist(Counter2) >= ReportData(i).FenceLower
                         Counter2 = Counter2 + 1
                     Loop
                     ReportData(i).WhiskerLower = templist(Counter2)
 
                     'Find the upper whisker
                     Counter2 = ReportData(i).NoOfEvents - 1
-                    ' The upper whisker is the largest sorted value strictly below the upper
+                    ' The upper whisker is the largest sorted value on or below the upper
                     ' fence, searched downward from the last index.
-                    Do Until templist(Counter2) < ReportData(i).FenceUpper
+                    Do Until templist(Counter2) <= ReportData(i).FenceUpper
                         Counter2 = Counter2 - 1
                     Loop
                     ReportData(i).WhiskerUpper = templist(Counter2)

@@ -1037,8 +1037,8 @@ Partial Module ReportProcedures
                     ' = 4, so the deviation is 2. When all amounts are equal, including the
                     ' single-amount case, the numerator is 0. The guard then skips the division by
                     ' n - 1, which would be 0 for one amount, and leaves the deviation at 0. The
-                    ' guard also keeps a zero or negative value from reaching Sqrt. Sqrt works on Double, so
-                    ' the Decimal value is converted before the root is taken.
+                    ' guard also keeps a zero or negative value from reaching Sqrt. Sqrt works on
+                    ' Double, so the Decimal value is converted before the root is taken.
                     PlayerData(1).StandardDeviation = Sqrt((SquareofSum - (SquareSum / Player1Counter)) / (Player1Counter - 1))
                 End If
             End If

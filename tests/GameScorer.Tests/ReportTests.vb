@@ -139,20 +139,30 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub ReportsFromTheUpdateScreenShowWhole()
+    Public Sub ReportsFromTheUpdateScreenAndFromReport8ShowWhole()
         Gui.Run(Sub()
                     Dim Program = StartWithSeasons()
                     Gui.Click(Program.ReportsButton)
-                    For Pass = 1 To 10
-                        Threading.Thread.Sleep(50)
-                        Application.DoEvents()
-                    Next
-                    ' What the screen shows of report 2's white page, where the grid boxes were.
-                    Using Screen As New Bitmap(740, 380), Capture = Graphics.FromImage(Screen)
-                        Capture.CopyFromScreen(Program.PointToScreen(New Point(86, 206)), Point.Empty, Screen.Size)
-                        Assert.Equal(0, Count(Screen, Program.BackColor))
-                    End Using
+                    ShowsWhole(Program)
+                    ' Left from report 2 to report 8, whose pictures are hidden on the way right to report 1.
+                    Gui.Click(Program.LeftArrow)
+                    Gui.Click(Program.LeftArrow)
+                    ShowsWhole(Program)
+                    Gui.Click(Program.RightArrow)
+                    ShowsWhole(Program)
                 End Sub)
+    End Sub
+
+    ''' <summary>What the screen shows of the report area, inside its edge, holds none of the form's own colour.</summary>
+    Private Sub ShowsWhole(ByVal Program As Form1)
+        For Pass = 1 To 10
+            Threading.Thread.Sleep(50)
+            Application.DoEvents()
+        Next
+        Using Screen As New Bitmap(740, 380), Capture = Graphics.FromImage(Screen)
+            Capture.CopyFromScreen(Program.PointToScreen(New Point(86, 206)), Point.Empty, Screen.Size)
+            Assert.Equal(0, Count(Screen, Program.BackColor))
+        End Using
     End Sub
 
 End Class
