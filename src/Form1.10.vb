@@ -278,6 +278,7 @@ Partial Public Class Form1
         Dim REportBackground As New Drawing.SolidBrush(Drawing.Color.LimeGreen)
         'Draw the scroll area background
         GraphicsChart.FillRectangle(REportBackground, 80, 200, 752, 392)
+        REportBackground.Dispose()
     End Sub
 
     ''' <summary>
