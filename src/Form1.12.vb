@@ -20,7 +20,9 @@ Partial Public Class Form1
             ' with an error.
             Try
                 LogoPicture.Visible = True
+                Dim OldLogo As Image = LogoPicture.Image
                 LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
+                If OldLogo IsNot Nothing Then OldLogo.Dispose()
             Catch
                 LogoPicture.Visible = False
             End Try
@@ -94,7 +96,9 @@ Partial Public Class Form1
         If Seasons(ActiveSeasonNo).LogoOnOff = "y" Then
             Try
                 LogoPicture.Visible = True
+                Dim OldLogo As Image = LogoPicture.Image
                 LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
+                If OldLogo IsNot Nothing Then OldLogo.Dispose()
             Catch
                 LogoPicture.Visible = False
             End Try
