@@ -122,6 +122,7 @@ Partial Public Class Form1
             End If
             If NoOfSeasons = 50 Then
                 MsgBox("The maximum number of seasons, which is " & 50 & ", has been reached.")
+                Exit Sub
             Else
                 'save the scoresheet identity details
                 Dim t As String
@@ -149,9 +150,8 @@ Partial Public Class Form1
                 PrintLine(1, EncryptionModule.EncryptString(t))
                 FileClose(1)
             End If
-            ' These steps run whether or not a file was written, including when the 50-season cap
-            ' was hit. Afterwards the last season becomes active, and that is the new one only
-            ' when a file was written.
+            ' These steps run only after a file was written, since the 50-season cap leaves the
+            ' handler above. Afterwards the last season, which is the new one, becomes active.
             ChangeMade = False
             SaveButton.Visible = False
             SaveAsNewButton.Visible = False
@@ -241,9 +241,13 @@ Partial Public Class Form1
             Dim graphicDetails As String
             graphicDetails = "Report" + System.Convert.ToString(LeftValue) + ".jpg"
             ' A missing image file throws here and ends in Abort before any report is drawn.
+            Dim oldImage As System.Drawing.Image = LeftArrow.Image
             LeftArrow.Image = System.Drawing.Bitmap.FromFile(RootFileDirectory + graphicDetails)
+            If Not oldImage Is Nothing Then oldImage.Dispose()
             graphicDetails = "Report" + System.Convert.ToString(RightValue) + ".jpg"
+            oldImage = RightArrow.Image
             RightArrow.Image = System.Drawing.Bitmap.FromFile(RootFileDirectory + graphicDetails)
+            If Not oldImage Is Nothing Then oldImage.Dispose()
             ' Everything report-specific is hidden first, so nothing from the previous report
             ' stays on screen. Only report 2 turns the scroll buttons back on, and only report 8
             ' shows the pictures.
@@ -323,9 +327,13 @@ Partial Public Class Form1
             End If
             Dim graphicDetails As String
             graphicDetails = "Report" + System.Convert.ToString(LeftValue) + ".jpg"
+            Dim oldImage As System.Drawing.Image = LeftArrow.Image
             LeftArrow.Image = System.Drawing.Bitmap.FromFile(RootFileDirectory + graphicDetails)
+            If Not oldImage Is Nothing Then oldImage.Dispose()
             graphicDetails = "Report" + System.Convert.ToString(RightValue) + ".jpg"
+            oldImage = RightArrow.Image
             RightArrow.Image = System.Drawing.Bitmap.FromFile(RootFileDirectory + graphicDetails)
+            If Not oldImage Is Nothing Then oldImage.Dispose()
             ScrollDown.Visible = False
             ScrollUp.Visible = False
             HallOfFameLogo.Visible = False
