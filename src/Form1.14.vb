@@ -265,8 +265,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location1.TextChanged
         Try
-            ' The comparison uses the text exactly as typed.
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).EventLocation <> Location1.Text Then
+            ' The comparison uses the StripSpaces result of the typed text.
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).EventLocation <> StripSpaces(Location1.Text) Then
                 ' The stored location is the StripSpaces result, not the raw text.
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).EventLocation = StripSpaces(Location1.Text)
                 ChangeMade = True
@@ -287,7 +287,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location2.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).EventLocation <> Location2.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).EventLocation <> StripSpaces(Location2.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).EventLocation = StripSpaces(Location2.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -303,7 +303,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location3.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).EventLocation <> Location3.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).EventLocation <> StripSpaces(Location3.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).EventLocation = StripSpaces(Location3.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -319,7 +319,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location4.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).EventLocation <> Location4.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).EventLocation <> StripSpaces(Location4.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).EventLocation = StripSpaces(Location4.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -335,7 +335,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location5.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).EventLocation <> Location5.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).EventLocation <> StripSpaces(Location5.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).EventLocation = StripSpaces(Location5.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -351,7 +351,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location6.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).EventLocation <> Location6.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).EventLocation <> StripSpaces(Location6.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).EventLocation = StripSpaces(Location6.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -367,7 +367,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location7.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).EventLocation <> Location7.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).EventLocation <> StripSpaces(Location7.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).EventLocation = StripSpaces(Location7.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -383,7 +383,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location8_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location8.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).EventLocation <> Location8.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).EventLocation <> StripSpaces(Location8.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).EventLocation = StripSpaces(Location8.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True
@@ -399,7 +399,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Location9_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Location9.TextChanged
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).EventLocation <> Location9.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).EventLocation <> StripSpaces(Location9.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).EventLocation = StripSpaces(Location9.Text)
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then SaveButton.Visible = True

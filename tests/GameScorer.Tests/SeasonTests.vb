@@ -96,6 +96,9 @@ Public Class SeasonTests
 
                     Program = Gui.StartProgram(Directory.GetCurrentDirectory())
                     Assert.Equal({"Home", "10", "-4.50", "-5.50"}, {Program.Location2.Text, Program.Amount2a.Text, Program.Amount2b.Text, Program.Amount2c.Text})
+                    ' A space after the stored location is no change to save.
+                    Program.Location2.Text = "Home "
+                    Assert.False(Program.SaveButton.Visible)
                     Program.Close()
                 End Sub)
     End Sub
