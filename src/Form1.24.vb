@@ -486,6 +486,13 @@ Partial Public Class Form1
             Else
                 MsgBox("This report is not currently available.", MsgBoxStyle.OKOnly)
             End If
+        Finally
+            FontBrush.Dispose()
+            FontBrushRed.Dispose()
+            FontBrushWhite.Dispose()
+            HeadFont.Dispose()
+            ReportFont.Dispose()
+            ReportFontBold.Dispose()
         End Try
 
     End Sub
