@@ -291,6 +291,12 @@ Partial Public Class Form1
             ' before anything is drawn, so one bad entry in any season cancels the whole chart and
             ' only this message appears.
             MsgBox("This report is not currently available.")
+        Finally
+            SolidBrush1.Dispose()
+            SolidBrush2.Dispose()
+            Font1.Dispose()
+            Font2.Dispose()
+            Font3.Dispose()
         End Try
     End Sub
 #End Region
@@ -422,6 +428,12 @@ Partial Public Class Form1
             ' The message shows once for the failing page, and that page ends without HasMorePages
             ' being set.
             MsgBox("This report is not currently available.")
+        Finally
+            SolidBrush1.Dispose()
+            SolidBrush2.Dispose()
+            Font1.Dispose()
+            Font2.Dispose()
+            Font3.Dispose()
         End Try
     End Sub
 
