@@ -359,6 +359,12 @@ Partial Public Class Form1
         Catch
             'ERROR HANDLER
             MsgBox("This report is not currently available.")
+        Finally
+            Heading.Dispose()
+            Subheading.Dispose()
+            Font.Dispose()
+            ColumnBrush.Dispose()
+            Pen.Dispose()
         End Try
 
     End Sub
