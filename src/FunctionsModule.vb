@@ -198,7 +198,7 @@ Module FunctionsModule
     End Function
 
     ''' <summary>
-    ''' Zero returns False because of the guard. For odd numbers the halving leaves a fraction: 7 /
+    ''' Zero returns True, set before the guard. For odd numbers the halving leaves a fraction: 7 /
     ''' 2 = 3.5, Int gives 3, remainder 0.5. For negatives Int rounds down: -3 / 2 = -1.5, Int gives
     ''' -2, remainder 0.5, so still odd.
     ''' </summary>
@@ -209,8 +209,8 @@ Module FunctionsModule
         Dim DivisionByTwo As Integer
         Dim Even As Boolean
 
-        'SET EVEN TO FALSE
-        Even = False
+        'SET EVEN TO TRUE FOR ZERO, OTHERWISE FALSE
+        Even = (Number = 0)
 
         'IF NUMBER IS EVEN RETURN TRUE
         If Not Number = 0 Then
