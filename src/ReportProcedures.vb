@@ -68,6 +68,12 @@ Partial Module ReportProcedures
             Else
                 MsgBox("This report is not currently available.")
             End If
+        Finally
+            BlackBrush.Dispose()
+            WhiteBrush.Dispose()
+            FontTitle.Dispose()
+            FontHeadings.Dispose()
+            Font.Dispose()
         End Try
 
     End Sub
