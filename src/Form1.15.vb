@@ -21,9 +21,8 @@ Partial Public Class Form1
             ' TextChanged also fires when the form fills the box itself. The stored value is
             ' compared first so that loading the display does not set ChangeMade or show the save
             ' button.
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).EventLocation <> Location10.Text Then
-                ' The test above uses the raw text, but the value stored is the StripSpaces
-                ' result. Changing either side alone changes which edits count as new.
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).EventLocation <> StripSpaces(Location10.Text) Then
+                ' The test above and the value stored both use the StripSpaces result.
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).EventLocation = StripSpaces(Location10.Text)
                 ' ChangeMade is set even when the save button stays hidden, so the unsaved flag
                 ' does not depend on which button is showing.
@@ -49,7 +48,7 @@ Partial Public Class Form1
     Private Sub Location11_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location11.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).EventLocation <> Location11.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).EventLocation <> StripSpaces(Location11.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).EventLocation = StripSpaces(Location11.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -68,7 +67,7 @@ Partial Public Class Form1
     Private Sub Location12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location12.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).EventLocation <> Location12.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).EventLocation <> StripSpaces(Location12.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).EventLocation = StripSpaces(Location12.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -87,7 +86,7 @@ Partial Public Class Form1
     Private Sub Location13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location13.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).EventLocation <> Location13.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).EventLocation <> StripSpaces(Location13.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).EventLocation = StripSpaces(Location13.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -106,7 +105,7 @@ Partial Public Class Form1
     Private Sub Location14_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location14.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).EventLocation <> Location14.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).EventLocation <> StripSpaces(Location14.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).EventLocation = StripSpaces(Location14.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -125,7 +124,7 @@ Partial Public Class Form1
     Private Sub Location15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location15.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).EventLocation <> Location15.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).EventLocation <> StripSpaces(Location15.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).EventLocation = StripSpaces(Location15.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -144,7 +143,7 @@ Partial Public Class Form1
     Private Sub Location16_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location16.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).EventLocation <> Location16.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).EventLocation <> StripSpaces(Location16.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).EventLocation = StripSpaces(Location16.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -164,7 +163,7 @@ Partial Public Class Form1
     Private Sub Location17_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location17.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).EventLocation <> Location17.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).EventLocation <> StripSpaces(Location17.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).EventLocation = StripSpaces(Location17.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -183,7 +182,7 @@ Partial Public Class Form1
     Private Sub Location18_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Location18.TextChanged
         ' Get new value
         Try
-            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).EventLocation <> Location18.Text Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).EventLocation <> StripSpaces(Location18.Text) Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).EventLocation = StripSpaces(Location18.Text)
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
