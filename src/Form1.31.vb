@@ -15,20 +15,19 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub PrintReport7_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintReport7.PrintPage
 
-        ' The Color argument sets each colour, not the variable name. A legend swatch and a
-        ' plotted line for the same slot must use the same brush, so BrushArray order has to match
-        ' the legend order below.
-        Dim YellowBrush As New SolidBrush(Color.Red)
-        Dim BlueBrush As New SolidBrush(Color.Yellow)
-        Dim RedBrush As New SolidBrush(Color.Purple)
-        Dim GreenBrush As New SolidBrush(Color.Brown)
+        ' A legend swatch and a plotted line for the same slot must use the same brush, so
+        ' BrushArray order has to match the legend order below.
+        Dim RedBrush As New SolidBrush(Color.Red)
+        Dim YellowBrush As New SolidBrush(Color.Yellow)
+        Dim PurpleBrush As New SolidBrush(Color.Purple)
+        Dim BrownBrush As New SolidBrush(Color.Brown)
         Dim BlackBrush As New SolidBrush(Color.Black)
-        Dim WhiteBrush As New SolidBrush(Color.Gray)
-        Dim GrayBrush As New SolidBrush(Color.White)
-        Dim PurpleBrush As New SolidBrush(Color.Green)
-        Dim PinkBrush As New SolidBrush(Color.Blue)
+        Dim GrayBrush As New SolidBrush(Color.Gray)
+        Dim WhiteBrush As New SolidBrush(Color.White)
+        Dim GreenBrush As New SolidBrush(Color.Green)
+        Dim BlueBrush As New SolidBrush(Color.Blue)
         Dim OrangeBrush As New SolidBrush(Color.Orange)
-        Dim SkyBlueBrush As New SolidBrush(Color.Cyan)
+        Dim CyanBrush As New SolidBrush(Color.Cyan)
         Dim BigDraw As New Font("Arial", 12, FontStyle.Bold)
         Dim SmallDraw As New Font("Arial", 10, FontStyle.Bold)
         Dim LittleDraw As New Font("Arial", 8)
@@ -64,16 +63,16 @@ Partial Public Class Form1
         Dim Ycom As Integer
         Try
 
-            BrushArray(1) = YellowBrush
-            BrushArray(2) = PinkBrush
-            BrushArray(3) = PurpleBrush
+            BrushArray(1) = RedBrush
+            BrushArray(2) = BlueBrush
+            BrushArray(3) = GreenBrush
             BrushArray(4) = OrangeBrush
-            BrushArray(5) = GreenBrush
-            BrushArray(6) = RedBrush
-            BrushArray(7) = BlueBrush
-            BrushArray(8) = SkyBlueBrush
+            BrushArray(5) = BrownBrush
+            BrushArray(6) = PurpleBrush
+            BrushArray(7) = YellowBrush
+            BrushArray(8) = CyanBrush
             BrushArray(9) = BlackBrush
-            BrushArray(10) = WhiteBrush
+            BrushArray(10) = GrayBrush
 
             m = 0
 
@@ -356,7 +355,7 @@ Partial Public Class Form1
 
             'amount equals the amount to go up to and IntervalAmount is the amount to start at
 
-            e.Graphics.FillRectangle(GrayBrush, 190, 200, 752, 392)
+            e.Graphics.FillRectangle(WhiteBrush, 190, 200, 752, 392)
             ' The frame has 2-pixel black edges around the 752 by 392 panel.
             e.Graphics.FillRectangle(BlackBrush, 190, 200, 2, 390)
             e.Graphics.FillRectangle(BlackBrush, 190, 200, 750, 2)
@@ -365,15 +364,15 @@ Partial Public Class Form1
             e.Graphics.DrawString("Distribution Curve For All Players", BigDraw, BlackBrush, 445, 205)
             If m > 0 Then
 
-                e.Graphics.FillRectangle(YellowBrush, 850, 217, 35, 2)
+                e.Graphics.FillRectangle(RedBrush, 850, 217, 35, 2)
                 e.Graphics.DrawString(data(1).PlayerName, LittleDraw, BlackBrush, 885, 210)
                 If m > 1 Then
 
-                    e.Graphics.FillRectangle(PinkBrush, 850, 227, 35, 2)
+                    e.Graphics.FillRectangle(BlueBrush, 850, 227, 35, 2)
                     e.Graphics.DrawString(data(2).PlayerName, LittleDraw, BlackBrush, 885, 220)
                     If m > 2 Then
 
-                        e.Graphics.FillRectangle(PurpleBrush, 850, 237, 35, 2)
+                        e.Graphics.FillRectangle(GreenBrush, 850, 237, 35, 2)
                         e.Graphics.DrawString(data(3).PlayerName, LittleDraw, BlackBrush, 885, 230)
                         If m > 3 Then
 
@@ -381,19 +380,19 @@ Partial Public Class Form1
                             e.Graphics.DrawString(data(4).PlayerName, LittleDraw, BlackBrush, 885, 240)
                             If m > 4 Then
 
-                                e.Graphics.FillRectangle(GreenBrush, 850, 257, 35, 2)
+                                e.Graphics.FillRectangle(BrownBrush, 850, 257, 35, 2)
                                 e.Graphics.DrawString(data(5).PlayerName, LittleDraw, BlackBrush, 885, 250)
                                 If m > 5 Then
 
-                                    e.Graphics.FillRectangle(RedBrush, 850, 267, 35, 2)
+                                    e.Graphics.FillRectangle(PurpleBrush, 850, 267, 35, 2)
                                     e.Graphics.DrawString(data(6).PlayerName, LittleDraw, BlackBrush, 885, 260)
                                     If m > 6 Then
 
-                                        e.Graphics.FillRectangle(BlueBrush, 850, 277, 35, 2)
+                                        e.Graphics.FillRectangle(YellowBrush, 850, 277, 35, 2)
                                         e.Graphics.DrawString(data(7).PlayerName, LittleDraw, BlackBrush, 885, 270)
                                         If m > 7 Then
 
-                                            e.Graphics.FillRectangle(SkyBlueBrush, 850, 287, 35, 2)
+                                            e.Graphics.FillRectangle(CyanBrush, 850, 287, 35, 2)
                                             e.Graphics.DrawString(data(8).PlayerName, LittleDraw, BlackBrush, 885, 280)
                                             If m > 8 Then
 
@@ -401,7 +400,7 @@ Partial Public Class Form1
                                                 e.Graphics.DrawString(data(9).PlayerName, LittleDraw, BlackBrush, 885, 290)
                                                 If m > 9 Then
 
-                                                    e.Graphics.FillRectangle(WhiteBrush, 850, 307, 35, 2)
+                                                    e.Graphics.FillRectangle(GrayBrush, 850, 307, 35, 2)
                                                     e.Graphics.DrawString(data(10).PlayerName, LittleDraw, BlackBrush, 885, 300)
 
                                                 End If
