@@ -35,14 +35,14 @@ Partial Public Class Form1
 		'total of the results recorded and the calculated statistics.
 		'
 		Dim i, j, k, PlayersFound, ArrayIndex, TempArrayPosition As Integer
-		Dim AValue As Decimal
+		Dim StartAngle As Decimal
 		' An upper bound of 10 gives slots 0 to 10. Slot 0 is never used, so slot n matches player
 		' n.
 		Dim Player1Details As DefinitionModule.ReportDetails() = New DefinitionModule.ReportDetails(10) {}
 		Dim TheValues(), ModeValues(), ModeFrequencies() As Decimal
 		Dim MoreThanOnceOnly As Boolean
 		Dim ModeCopy As Integer
-		Dim BattingAverageNumber As Decimal
+		Dim SweepAngle As Decimal
 		Dim Player1Total, Player2Total, Player3Total, Player4Total, Player5Total, Player6Total, Player7Total, Player8Total, Player9Total, Player10Total As Decimal
 		Dim Player1Number, Player2Number, Player3Number, Player4Number, Player5Number, Player6Number, Player7Number, Player8Number, Player9Number, Player10Number As Integer
 
@@ -1354,7 +1354,7 @@ Partial Public Class Form1
 				' j runs from 0 while i runs from 1, so player i always gets MyColours(i - 1), the
 				' same colour as its key line.
 				j = 0 'Show what colour is being used
-				AValue = (-90) 'Start drawing the pie chart at this Decimal.
+				StartAngle = (-90) 'Start drawing the pie chart at this Decimal.
 				' Each slice spans |value| / ChartTotal of 360 degrees, drawn clockwise from -90,
 				' the top of the circle. Means of 10 and 30 give a total of 40 and slices of 90
 				' and 270 degrees. A zero value gets a zero-width slice but still uses up its
@@ -1363,18 +1363,18 @@ Partial Public Class Form1
 					If Player1Details(i).Mean < 0 Then
 						' A negative statistic is charted by its size, so -10 and 10 get slices of
 						' equal width.
-						BattingAverageNumber = ((Player1Details(i).Mean * -1) / ChartTotal) * 360
+						SweepAngle = ((Player1Details(i).Mean * -1) / ChartTotal) * 360
 					ElseIf Player1Details(i).Mean > 0 Then
-						BattingAverageNumber = (Player1Details(i).Mean / ChartTotal) * 360
+						SweepAngle = (Player1Details(i).Mean / ChartTotal) * 360
 					Else
-						BattingAverageNumber = 0
+						SweepAngle = 0
 					End If
 					' MyColours is typed Object, so the brush argument is resolved at run time.
 					' The Decimal angles are narrowed to Single for the call.
-					e.Graphics.FillPie(MyColours(j), 240, 320, 150, 150, AValue, BattingAverageNumber)
-					e.Graphics.DrawPie(PieChartLine, 240, 320, 150, 150, AValue, BattingAverageNumber)
+					e.Graphics.FillPie(MyColours(j), 240, 320, 150, 150, StartAngle, SweepAngle)
+					e.Graphics.DrawPie(PieChartLine, 240, 320, 150, 150, StartAngle, SweepAngle)
 					j += 1
-					AValue += BattingAverageNumber
+					StartAngle += SweepAngle
 				Next
 
 				'Draw the Pie Chart for the Median.
@@ -1392,19 +1392,19 @@ Partial Public Class Form1
 				Next
 
 				j = 0 'Show what colour is being used
-				AValue = (-90) 'Start drawing the pie chart at this Decimal.
+				StartAngle = (-90) 'Start drawing the pie chart at this Decimal.
 				For i = 1 To PlayersFound Step 1
 					If Player1Details(i).Median < 0 Then
-						BattingAverageNumber = ((Player1Details(i).Median * -1) / ChartTotal) * 360
+						SweepAngle = ((Player1Details(i).Median * -1) / ChartTotal) * 360
 					ElseIf Player1Details(i).Median > 0 Then
-						BattingAverageNumber = (Player1Details(i).Median / ChartTotal) * 360
+						SweepAngle = (Player1Details(i).Median / ChartTotal) * 360
 					Else
-						BattingAverageNumber = 0
+						SweepAngle = 0
 					End If
-					e.Graphics.FillPie(MyColours(j), 410, 320, 150, 150, AValue, BattingAverageNumber)
-					e.Graphics.DrawPie(PieChartLine, 410, 320, 150, 150, AValue, BattingAverageNumber)
+					e.Graphics.FillPie(MyColours(j), 410, 320, 150, 150, StartAngle, SweepAngle)
+					e.Graphics.DrawPie(PieChartLine, 410, 320, 150, 150, StartAngle, SweepAngle)
 					j += 1
-					AValue += BattingAverageNumber
+					StartAngle += SweepAngle
 				Next
 
 				'Draw the Pie Chart for the Mode.
@@ -1422,19 +1422,19 @@ Partial Public Class Form1
 				Next
 
 				j = 0 'Show what colour is being used
-				AValue = (-90) 'Start drawing the pie chart at this Decimal.
+				StartAngle = (-90) 'Start drawing the pie chart at this Decimal.
 				For i = 1 To PlayersFound Step 1
 					If Player1Details(i).Mode < 0 Then
-						BattingAverageNumber = ((Player1Details(i).Mode * -1) / ChartTotal) * 360
+						SweepAngle = ((Player1Details(i).Mode * -1) / ChartTotal) * 360
 					ElseIf Player1Details(i).Mode > 0 Then
-						BattingAverageNumber = (Player1Details(i).Mode / ChartTotal) * 360
+						SweepAngle = (Player1Details(i).Mode / ChartTotal) * 360
 					Else
-						BattingAverageNumber = 0
+						SweepAngle = 0
 					End If
-					e.Graphics.FillPie(MyColours(j), 580, 320, 150, 150, AValue, BattingAverageNumber)
-					e.Graphics.DrawPie(PieChartLine, 580, 320, 150, 150, AValue, BattingAverageNumber)
+					e.Graphics.FillPie(MyColours(j), 580, 320, 150, 150, StartAngle, SweepAngle)
+					e.Graphics.DrawPie(PieChartLine, 580, 320, 150, 150, StartAngle, SweepAngle)
 					j += 1
-					AValue += BattingAverageNumber
+					StartAngle += SweepAngle
 				Next
 
 				'Draw the Pie Chart for the Standard Deviation.
@@ -1452,19 +1452,19 @@ Partial Public Class Form1
 				Next
 
 				j = 0 'Show what colour is being used
-				AValue = (-90) 'Start drawing the pie chart at this Decimal.
+				StartAngle = (-90) 'Start drawing the pie chart at this Decimal.
 				For i = 1 To PlayersFound Step 1
 					If Player1Details(i).StandardDeviation < 0 Then
-						BattingAverageNumber = ((Player1Details(i).StandardDeviation * -1) / ChartTotal) * 360
+						SweepAngle = ((Player1Details(i).StandardDeviation * -1) / ChartTotal) * 360
 					ElseIf Player1Details(i).StandardDeviation > 0 Then
-						BattingAverageNumber = (Player1Details(i).StandardDeviation / ChartTotal) * 360
+						SweepAngle = (Player1Details(i).StandardDeviation / ChartTotal) * 360
 					Else
-						BattingAverageNumber = 0
+						SweepAngle = 0
 					End If
-					e.Graphics.FillPie(MyColours(j), 750, 320, 150, 150, AValue, BattingAverageNumber)
-					e.Graphics.DrawPie(PieChartLine, 750, 320, 150, 150, AValue, BattingAverageNumber)
+					e.Graphics.FillPie(MyColours(j), 750, 320, 150, 150, StartAngle, SweepAngle)
+					e.Graphics.DrawPie(PieChartLine, 750, 320, 150, 150, StartAngle, SweepAngle)
 					j += 1
-					AValue += BattingAverageNumber
+					StartAngle += SweepAngle
 				Next
 			End If
 
