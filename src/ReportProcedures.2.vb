@@ -13,12 +13,12 @@ Module ReportProcedures
 		' Despite the names, these are brushes, and every line, tick and dot is drawn as a filled
 		' rectangle. The colours must match the legend order further down: red for mean, blue for
 		' median, green for mode, orange for standard deviation.
-		Dim MyPen As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
-		Dim MyfillPen As New System.Drawing.SolidBrush(System.Drawing.Color.White)
-		Dim MyRedPen As New System.Drawing.SolidBrush(System.Drawing.Color.Red)
-		Dim MyGreenPen As New System.Drawing.SolidBrush(System.Drawing.Color.Green)
-		Dim MyBluePen As New System.Drawing.SolidBrush(System.Drawing.Color.Blue)
-		Dim MyOrangePen As New System.Drawing.SolidBrush(System.Drawing.Color.Orange)
+		Dim BlackBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+		Dim WhiteBrush As New System.Drawing.SolidBrush(System.Drawing.Color.White)
+		Dim RedBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Red)
+		Dim GreenBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Green)
+		Dim BlueBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Blue)
+		Dim OrangeBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Orange)
 		
 		Dim MyFont As New System.Drawing.Font("Arial", 12, FontStyle.Bold)
 		Dim MyFont10b As New System.Drawing.Font("Arial", 10, FontStyle.Bold)
@@ -1217,98 +1217,98 @@ Module ReportProcedures
 				
 				' This draws a white panel at (80, 200) with a 2-pixel black border on all four
 				' sides.
-				GraphicsChart.FillRectangle(MyfillPen, 80, 200, 752, 392)
-				GraphicsChart.FillRectangle(MyPen, 80, 200, 2, 390)
-				GraphicsChart.FillRectangle(MyPen, 80, 200, 750, 2)
-				GraphicsChart.FillRectangle(MyPen, 830, 200, 2, 390)
-				GraphicsChart.FillRectangle(MyPen, 80, 590, 752, 2)
+				GraphicsChart.FillRectangle(WhiteBrush, 80, 200, 752, 392)
+				GraphicsChart.FillRectangle(BlackBrush, 80, 200, 2, 390)
+				GraphicsChart.FillRectangle(BlackBrush, 80, 200, 750, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 830, 200, 2, 390)
+				GraphicsChart.FillRectangle(BlackBrush, 80, 590, 752, 2)
 				
-				GraphicsChart.DrawString("Line Graph Showing The Descriptive Statistics", MyFont, MyPen, 285, 205)
+				GraphicsChart.DrawString("Line Graph Showing The Descriptive Statistics", MyFont, BlackBrush, 285, 205)
 				
-				GraphicsChart.DrawString("Mean", MyFont8, MyPen, 775, 210)
+				GraphicsChart.DrawString("Mean", MyFont8, BlackBrush, 775, 210)
 				
-				GraphicsChart.DrawString("Median", MyFont8, MyPen, 775, 220)
+				GraphicsChart.DrawString("Median", MyFont8, BlackBrush, 775, 220)
 				
-				GraphicsChart.DrawString("Mode", MyFont8, MyPen, 775, 230)
+				GraphicsChart.DrawString("Mode", MyFont8, BlackBrush, 775, 230)
 				
-				GraphicsChart.DrawString("Std. Dev.", MyFont8, MyPen, 775, 240)
+				GraphicsChart.DrawString("Std. Dev.", MyFont8, BlackBrush, 775, 240)
 				
 				'Legend Signs
 				
-				GraphicsChart.FillRectangle(MyRedPen, 740, 217, 35, 2)
+				GraphicsChart.FillRectangle(RedBrush, 740, 217, 35, 2)
 				
-				GraphicsChart.FillRectangle(MyBluePen, 740, 225, 35, 2)
+				GraphicsChart.FillRectangle(BlueBrush, 740, 225, 35, 2)
 				
-				GraphicsChart.FillRectangle(MyGreenPen, 740, 235, 35, 2)
+				GraphicsChart.FillRectangle(GreenBrush, 740, 235, 35, 2)
 				
-				GraphicsChart.FillRectangle(MyOrangePen, 740, 245, 35, 2)
+				GraphicsChart.FillRectangle(OrangeBrush, 740, 245, 35, 2)
 				
 				'Legend Box
 				
-				GraphicsChart.FillRectangle(MyPen, 735, 209, 2, 47)
+				GraphicsChart.FillRectangle(BlackBrush, 735, 209, 2, 47)
 				
-				GraphicsChart.FillRectangle(MyPen, 735, 209, 90, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 735, 209, 90, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 735, 255, 90, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 735, 255, 90, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 823, 209, 2, 48)
+				GraphicsChart.FillRectangle(BlackBrush, 823, 209, 2, 48)
 				
 				
 				' The y-axis title is drawn vertically, one letter every 10 pixels.
-				GraphicsChart.DrawString("A", MyFont10b, MyPen, 95, 351)
+				GraphicsChart.DrawString("A", MyFont10b, BlackBrush, 95, 351)
 				
-				GraphicsChart.DrawString("m", MyFont10b, MyPen, 95, 361)
+				GraphicsChart.DrawString("m", MyFont10b, BlackBrush, 95, 361)
 				
-				GraphicsChart.DrawString("o", MyFont10b, MyPen, 95, 371)
+				GraphicsChart.DrawString("o", MyFont10b, BlackBrush, 95, 371)
 				
-				GraphicsChart.DrawString("u", MyFont10b, MyPen, 95, 381)
+				GraphicsChart.DrawString("u", MyFont10b, BlackBrush, 95, 381)
 				
-				GraphicsChart.DrawString("n", MyFont10b, MyPen, 95, 391)
+				GraphicsChart.DrawString("n", MyFont10b, BlackBrush, 95, 391)
 				
-				GraphicsChart.DrawString("t", MyFont10b, MyPen, 95, 401)
+				GraphicsChart.DrawString("t", MyFont10b, BlackBrush, 95, 401)
 				
-				GraphicsChart.DrawString("s", MyFont10b, MyPen, 95, 411)
+				GraphicsChart.DrawString("s", MyFont10b, BlackBrush, 95, 411)
 				
 				' This places the x-axis title.
-				GraphicsChart.DrawString("Players", MyFont10b, MyPen, 445, 560)
+				GraphicsChart.DrawString("Players", MyFont10b, BlackBrush, 445, 560)
 				
 				' The y axis runs from y 251 to 533. The longer tick at 251 marks ActualTop. The
 				' short ticks every 20 pixels from 271 to 531 mark the 14 steps.
-				GraphicsChart.FillRectangle(MyPen, 130, 251, 2, 282)
+				GraphicsChart.FillRectangle(BlackBrush, 130, 251, 2, 282)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 251, 9, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 251, 9, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 271, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 271, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 291, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 291, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 311, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 311, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 331, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 331, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 351, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 351, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 371, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 371, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 391, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 391, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 411, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 411, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 431, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 431, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 451, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 451, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 471, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 471, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 491, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 491, 3, 2)
 				
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 511, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 511, 3, 2)
 				
-				GraphicsChart.FillRectangle(MyPen, 127, 531, 3, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, 531, 3, 2)
 				
 				' This is the baseline at the ActualBottom height, running from x 127 to 797.
-				GraphicsChart.FillRectangle(MyPen, 127, Counter4, 670, 2)
+				GraphicsChart.FillRectangle(BlackBrush, 127, Counter4, 670, 2)
 				
 				' Named players are packed into slots 1 to Counter1 in their original order, so
 				' the chart has no gaps. The copy never overwrites an unread slot, because
@@ -1332,13 +1332,13 @@ Module ReportProcedures
 				SpanX = Int(740 / (Counter1 + 1))
 				
 				For Incrementd = 1 To Counter1
-					GraphicsChart.FillRectangle(MyPen, Counter3 + (SpanX * Incrementd), Counter4, 2, 5)
+					GraphicsChart.FillRectangle(BlackBrush, Counter3 + (SpanX * Incrementd), Counter4, 2, 5)
 					' Names are shifted left by about half their width, at roughly 4 pixels per
 					' character, so they sit roughly centred under the tick.
-					GraphicsChart.DrawString(ReportArray(Incrementd).PlayerName, New System.Drawing.Font("Arial", 7, FontStyle.Bold), MyPen, Counter3 + (SpanX * Incrementd) - (ReportArray(Incrementd).PlayerName.Length * 2) - 5, Counter4 + 10)
+					GraphicsChart.DrawString(ReportArray(Incrementd).PlayerName, New System.Drawing.Font("Arial", 7, FontStyle.Bold), BlackBrush, Counter3 + (SpanX * Incrementd) - (ReportArray(Incrementd).PlayerName.Length * 2) - 5, Counter4 + 10)
 				Next Incrementd
 				' This short upright tick closes the right end of the baseline.
-				GraphicsChart.FillRectangle(MyPen, 797, Counter4 - 4, 2, 9)
+				GraphicsChart.FillRectangle(BlackBrush, 797, Counter4 - 4, 2, 9)
 				
 				' Labels are written on every second step, 40 pixels apart. Each label is placed 4
 				' pixels above its tick so the 7-point text lines up with it, and right-aligned
@@ -1346,115 +1346,115 @@ Module ReportProcedures
 				Counter7 = ActualBottom
 				
 				Dim CounterPoint, CounterPoint2 As Integer
-				Dim SrTplace As String
-				SrTplace = CStr(Counter7)
+				Dim ScaleLabel As String
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
 					' Negative labels lose the minus sign and are wrapped in parentheses, so -3 is
 					' shown as (3).
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 527)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 527)
 				
 				Counter7 = ActualBottom + (ActualRange * 2)
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 487)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 487)
 				
 				Counter7 = ActualBottom + (ActualRange * 4)
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 447)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 447)
 				
 				Counter7 = ActualBottom + (ActualRange * 6)
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 407)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 407)
 				
 				Counter7 = ActualBottom + (ActualRange * 8)
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 367)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 367)
 				
 				
 				Counter7 = ActualBottom + (ActualRange * 10)
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 327)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 327)
 				
 				Counter7 = ActualBottom + (ActualRange * 12)
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 287)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 287)
 				
 				Counter7 = ActualTop
-				SrTplace = CStr(Counter7)
+				ScaleLabel = CStr(Counter7)
 				If Counter7 < 0 Then
-					SrTplace = SrTplace.Remove(0, 1)
-					SrTplace = "(" + SrTplace + ")"
+					ScaleLabel = ScaleLabel.Remove(0, 1)
+					ScaleLabel = "(" + ScaleLabel + ")"
 				End If
-				CounterPoint2 = SrTplace.Length
-				GraphicsChart.DrawString(SrTplace, New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 123 - (CounterPoint2 * 4), 247)
+				CounterPoint2 = ScaleLabel.Length
+				GraphicsChart.DrawString(ScaleLabel, New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 123 - (CounterPoint2 * 4), 247)
 				
 				Dim CounterPoint3 As Integer
 				CounterPoint3 = 0
 				' This finds the first step above zero, capped at 14. The step count cancels out
 				' of the position below, so the zero line lands at 531 − 20 × (−ActualBottom) /
-				' ActualRange. For bottom -3 and step 2: CounterPoint is 2, ActulValue is 0.5, and
+				' ActualRange. For bottom -3 and step 2: CounterPoint is 2, ActualValue is 0.5, and
 				' the position is 531 − 40 + 10 = 501.
 				Do While Not ((ActualBottom + (CounterPoint3 * ActualRange)) > 0) And Not (CounterPoint3 = 14)
 					CounterPoint3 = CounterPoint3 + 1
 				Loop 
 				CounterPoint = CounterPoint3
-				Dim Multiple11 As Integer
+				Dim StepHeight As Integer
 				' Each scale step is 20 pixels, so one unit of score is 20 / ActualRange pixels.
-				Multiple11 = 20
+				StepHeight = 20
 				
 				
-				Dim ActulValue As Decimal
+				Dim ActualValue As Decimal
 				Dim ActualPosition As Decimal
 				
 				
-				ActulValue = (ActualBottom + (CounterPoint * ActualRange)) / ActualRange
-				ActualPosition = Counter4 - (CounterPoint * Multiple11) + (ActulValue * Multiple11)
+				ActualValue = (ActualBottom + (CounterPoint * ActualRange)) / ActualRange
+				ActualPosition = Counter4 - (CounterPoint * StepHeight) + (ActualValue * StepHeight)
 				
 				
 				' The "zero" label sits to the right of the plot, raised 6 pixels to line up with
 				' the dashed line.
-				GraphicsChart.DrawString("zero", New System.Drawing.Font("Arial", 7, FontStyle.Regular), MyPen, 796, CSng(ActualPosition - 6))
+				GraphicsChart.DrawString("zero", New System.Drawing.Font("Arial", 7, FontStyle.Regular), BlackBrush, 796, CSng(ActualPosition - 6))
 				
 				' The dashed zero line is made of 2-pixel dashes every 3 pixels across the plot
 				' width.
 				For Incrementd = 130 To 796 Step 3
-					GraphicsChart.FillRectangle(MyPen, Incrementd, CSng(ActualPosition), 2, 1)
+					GraphicsChart.FillRectangle(BlackBrush, Incrementd, CSng(ActualPosition), 2, 1)
 				Next Incrementd
 				
-				Multiple11 = 20
+				StepHeight = 20
 				
 				Dim SavePlace As Decimal
 				' SavePlace is the x of the current player's tick. It starts at the first player
@@ -1476,29 +1476,29 @@ Module ReportProcedures
 							Else
 								GraphPoint = (ReportArray(Incrementd).Mean - ReportArray(Incrementd - 1).Mean) / SpanX
 							End If
-							GraphPoint = (Multiple11 / ActualRange) * GraphPoint
+							GraphPoint = (StepHeight / ActualRange) * GraphPoint
 						End If
 						' The segment starts at the previous player's value mapped to pixels. A
 						' value v sits at ActualPosition − (20 / ActualRange) × v.
 						If ReportArray(Incrementd - 1).Mean < 0 Then
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).Mean)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).Mean)
 						ElseIf ReportArray(Incrementd - 1).Mean > 0 Then 
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).Mean)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).Mean)
 						Else
 							GraphPoint3 = ActualPosition
 						End If
 						' The segment is drawn as 2-by-2 dots in every column from the previous
 						' tick to the current one, both ends included.
 						For Counter2 = SavePlace - SpanX To SavePlace
-							GraphicsChart.FillRectangle(MyRedPen, Counter2, GraphPoint3, 2, 2)
+							GraphicsChart.FillRectangle(RedBrush, Counter2, GraphPoint3, 2, 2)
 							GraphPoint3 = GraphPoint3 - GraphPoint
 						Next Counter2
 					End If
 					' Counter9 is an Integer, so the marker's y is rounded to a whole pixel. The
 					' marker glyph is drawn 2 pixels left and 7 pixels up so it centres on the
 					' point.
-					Counter9 = (ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd).Mean))
-					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), MyRedPen, SavePlace - 2, Counter9 - 7)
+					Counter9 = (ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd).Mean))
+					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), RedBrush, SavePlace - 2, Counter9 - 7)
 					SavePlace = SavePlace + SpanX
 				Next Incrementd
 				
@@ -1516,22 +1516,22 @@ Module ReportProcedures
 							Else
 								GraphPoint = (ReportArray(Incrementd).Median - ReportArray(Incrementd - 1).Median) / SpanX
 							End If
-							GraphPoint = (Multiple11 / ActualRange) * GraphPoint
+							GraphPoint = (StepHeight / ActualRange) * GraphPoint
 						End If
 						If ReportArray(Incrementd - 1).Median < 0 Then
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).Median)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).Median)
 						ElseIf ReportArray(Incrementd - 1).Median > 0 Then 
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).Median)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).Median)
 						Else
 							GraphPoint3 = ActualPosition
 						End If
 						For Counter2 = SavePlace - SpanX To SavePlace
-							GraphicsChart.FillRectangle(MyBluePen, Counter2, GraphPoint3, 2, 2)
+							GraphicsChart.FillRectangle(BlueBrush, Counter2, GraphPoint3, 2, 2)
 							GraphPoint3 = GraphPoint3 - GraphPoint
 						Next Counter2
 					End If
-					Counter9 = (ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd).Median))
-					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), MyBluePen, SavePlace - 2, Counter9 - 7)
+					Counter9 = (ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd).Median))
+					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), BlueBrush, SavePlace - 2, Counter9 - 7)
 					SavePlace = SavePlace + SpanX
 				Next Incrementd
 				
@@ -1549,22 +1549,22 @@ Module ReportProcedures
 							Else
 								GraphPoint = (ReportArray(Incrementd).Mode - ReportArray(Incrementd - 1).Mode) / SpanX
 							End If
-							GraphPoint = (Multiple11 / ActualRange) * GraphPoint
+							GraphPoint = (StepHeight / ActualRange) * GraphPoint
 						End If
 						If ReportArray(Incrementd - 1).Mode < 0 Then
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).Mode)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).Mode)
 						ElseIf ReportArray(Incrementd - 1).Mode > 0 Then 
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).Mode)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).Mode)
 						Else
 							GraphPoint3 = ActualPosition
 						End If
 						For Counter2 = SavePlace - SpanX To SavePlace
-							GraphicsChart.FillRectangle(MyGreenPen, Counter2, GraphPoint3, 2, 2)
+							GraphicsChart.FillRectangle(GreenBrush, Counter2, GraphPoint3, 2, 2)
 							GraphPoint3 = GraphPoint3 - GraphPoint
 						Next Counter2
 					End If
-					Counter9 = (ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd).Mode))
-					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), MyGreenPen, SavePlace - 2, Counter9 - 7)
+					Counter9 = (ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd).Mode))
+					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), GreenBrush, SavePlace - 2, Counter9 - 7)
 					SavePlace = SavePlace + SpanX
 				Next Incrementd
 				
@@ -1583,22 +1583,22 @@ Module ReportProcedures
 							Else
 								GraphPoint = (ReportArray(Incrementd).StandardDeviation - ReportArray(Incrementd - 1).StandardDeviation) / SpanX
 							End If
-							GraphPoint = (Multiple11 / ActualRange) * GraphPoint
+							GraphPoint = (StepHeight / ActualRange) * GraphPoint
 						End If
 						If ReportArray(Incrementd - 1).StandardDeviation < 0 Then
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).StandardDeviation)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).StandardDeviation)
 						ElseIf ReportArray(Incrementd - 1).StandardDeviation > 0 Then 
-							GraphPoint3 = ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd - 1).StandardDeviation)
+							GraphPoint3 = ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd - 1).StandardDeviation)
 						Else
 							GraphPoint3 = ActualPosition
 						End If
 						For Counter2 = SavePlace - SpanX To SavePlace
-							GraphicsChart.FillRectangle(MyOrangePen, Counter2, GraphPoint3, 2, 2)
+							GraphicsChart.FillRectangle(OrangeBrush, Counter2, GraphPoint3, 2, 2)
 							GraphPoint3 = GraphPoint3 - GraphPoint
 						Next Counter2
 					End If
-					Counter9 = (ActualPosition - ((Multiple11 / ActualRange) * ReportArray(Incrementd).StandardDeviation))
-					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), MyOrangePen, SavePlace - 2, Counter9 - 7)
+					Counter9 = (ActualPosition - ((StepHeight / ActualRange) * ReportArray(Incrementd).StandardDeviation))
+					GraphicsChart.DrawString(Chr(149), New System.Drawing.Font("Arial", 10, FontStyle.Bold), OrangeBrush, SavePlace - 2, Counter9 - 7)
 					SavePlace = SavePlace + SpanX
 				Next Incrementd
 				
