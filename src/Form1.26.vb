@@ -25,9 +25,9 @@ Partial Public Class Form1
     Public Sub PrintReport2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintReport2.PrintPage
         'Set up the Basic Font Styles & Colours to be used for the Reports
         'The Colours used are set, no matter what font Style is applied
-        Dim BlackFont As New SolidBrush(Color.Black)
-        Dim WhiteFont As New SolidBrush(Color.White)
-        Dim RedFont As New SolidBrush(Color.Red)
+        Dim BlackBrush As New SolidBrush(Color.Black)
+        Dim WhiteBrush As New SolidBrush(Color.White)
+        Dim RedBrush As New SolidBrush(Color.Red)
         'Set up the Fonts that will be used for Reports, Person & Comments Fonts
         Dim HeaderFont As New Font("Arial", 12, FontStyle.Bold)
         Dim PersonFont As New Font("Arial", 8)
@@ -36,8 +36,8 @@ Partial Public Class Form1
         Try
             'Text that appears on the printed report page. Format =e.graphics.drawstring(..to display.., ..font variable.., ...brush variable.. , .X Location.. , .Y Location.. )
             'Display the Report Heading & Team details
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).Title, HeaderFont, BlackFont, 445, 10)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).Period, HeaderFont, BlackFont, 480, 30)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).Title, HeaderFont, BlackBrush, 445, 10)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).Period, HeaderFont, BlackBrush, 480, 30)
             'Display the Club(Team) Logo if required & Path recorded of an associated picture
             If Seasons(ActiveSeasonNo).LogoOnOff = "y" Or Seasons(ActiveSeasonNo).LogoOnOff = "Y" Then
                 ' Image.FromFile throws if the path is missing or is not an image. The Catch below
@@ -49,19 +49,19 @@ Partial Public Class Form1
                 ' The logo is stretched to a fixed 120 by 120 box whatever its own proportions.
                 e.Graphics.DrawImage(LogoPicture.Image, 505, 70, 120, 120)
             End If
-            e.Graphics.DrawString("Amounts Won & Lost", HeaderFont, BlackFont, 470, 205)
+            e.Graphics.DrawString("Amounts Won & Lost", HeaderFont, BlackBrush, 470, 205)
             'Display the Players names
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player1, PersonFont, BlackFont, 450, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player1, PersonFont, BlackBrush, 450, 235)
             ' Name columns step 50 units to the right per player, starting at 450 for Player1.
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player2, PersonFont, BlackFont, 500, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player3, PersonFont, BlackFont, 550, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player4, PersonFont, BlackFont, 600, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player5, PersonFont, BlackFont, 650, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player6, PersonFont, BlackFont, 700, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player7, PersonFont, BlackFont, 750, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player8, PersonFont, BlackFont, 800, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player9, PersonFont, BlackFont, 850, 235)
-            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player10, PersonFont, BlackFont, 900, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player2, PersonFont, BlackBrush, 500, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player3, PersonFont, BlackBrush, 550, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player4, PersonFont, BlackBrush, 600, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player5, PersonFont, BlackBrush, 650, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player6, PersonFont, BlackBrush, 700, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player7, PersonFont, BlackBrush, 750, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player8, PersonFont, BlackBrush, 800, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player9, PersonFont, BlackBrush, 850, 235)
+            e.Graphics.DrawString(Seasons(ActiveSeasonNo).PlayersNames.Player10, PersonFont, BlackBrush, 900, 235)
             'Print the averaged out winnings or losses
             Dim Player1Total As Decimal = 0
             Dim Player1Average As Decimal = 0
@@ -184,74 +184,74 @@ Partial Public Class Form1
             'Print the Total & averaged out winnings or losses
             '=e.graphics.drawstring(..to display.., ..font variable.., ...brush variable.. , .X Location.. , .Y Location.. )
             Dim YMargin As Integer = 260
-            e.Graphics.DrawString("Total", CommentFont, BlackFont, 270, YMargin)
+            e.Graphics.DrawString("Total", CommentFont, BlackBrush, 270, YMargin)
             ' A player with a blank name gets no total drawn, leaving that column empty. Amount
             ' columns start at 400 and step 50 per player.
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player1 = "") Then
                 ' A negative value is drawn in red and 8 units further right than a positive value
                 ' in the same column. The same rule is used for averages and event amounts.
-                If Player1Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Total)), CommentFont, RedFont, 400 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Total)), CommentFont, BlackFont, 400, YMargin)
+                If Player1Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Total)), CommentFont, RedBrush, 400 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Total)), CommentFont, BlackBrush, 400, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player2 = "") Then
-                If Player2Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Total)), CommentFont, RedFont, 450 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Total)), CommentFont, BlackFont, 450, YMargin)
+                If Player2Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Total)), CommentFont, RedBrush, 450 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Total)), CommentFont, BlackBrush, 450, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player3 = "") Then
-                If Player3Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Total)), CommentFont, RedFont, 500 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Total)), CommentFont, BlackFont, 500, YMargin)
+                If Player3Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Total)), CommentFont, RedBrush, 500 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Total)), CommentFont, BlackBrush, 500, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player4 = "") Then
-                If Player4Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Total)), CommentFont, RedFont, 550 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Total)), CommentFont, BlackFont, 550, YMargin)
+                If Player4Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Total)), CommentFont, RedBrush, 550 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Total)), CommentFont, BlackBrush, 550, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player5 = "") Then
-                If Player5Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Total)), CommentFont, RedFont, 600 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Total)), CommentFont, BlackFont, 600, YMargin)
+                If Player5Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Total)), CommentFont, RedBrush, 600 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Total)), CommentFont, BlackBrush, 600, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player6 = "") Then
-                If Player6Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Total)), CommentFont, RedFont, 650 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Total)), CommentFont, BlackFont, 650, YMargin)
+                If Player6Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Total)), CommentFont, RedBrush, 650 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Total)), CommentFont, BlackBrush, 650, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player7 = "") Then
-                If Player7Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Total)), CommentFont, RedFont, 700 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Total)), CommentFont, BlackFont, 700, YMargin)
+                If Player7Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Total)), CommentFont, RedBrush, 700 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Total)), CommentFont, BlackBrush, 700, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player8 = "") Then
-                If Player8Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Total)), CommentFont, RedFont, 750 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Total)), CommentFont, BlackFont, 750, YMargin)
+                If Player8Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Total)), CommentFont, RedBrush, 750 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Total)), CommentFont, BlackBrush, 750, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player9 = "") Then
-                If Player9Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Total)), CommentFont, RedFont, 800 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Total)), CommentFont, BlackFont, 800, YMargin)
+                If Player9Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Total)), CommentFont, RedBrush, 800 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Total)), CommentFont, BlackBrush, 800, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player10 = "") Then
-                If Player10Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Total)), CommentFont, RedFont, 850 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Total)), CommentFont, BlackFont, 850, YMargin)
+                If Player10Total < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Total)), CommentFont, RedBrush, 850 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Total)), CommentFont, BlackBrush, 850, YMargin)
             End If
             ' The averages row sits 20 units below the totals row, matching the spacing of the
             ' event rows.
             YMargin = 280
-            e.Graphics.DrawString("Average", CommentFont, BlackFont, 270, YMargin)
+            e.Graphics.DrawString("Average", CommentFont, BlackBrush, 270, YMargin)
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player1 = "") Then
-                If Player1Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Average)), CommentFont, RedFont, 400 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Average)), CommentFont, BlackFont, 400, YMargin)
+                If Player1Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Average)), CommentFont, RedBrush, 400 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player1Average)), CommentFont, BlackBrush, 400, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player2 = "") Then
-                If Player2Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Average)), CommentFont, RedFont, 450 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Average)), CommentFont, BlackFont, 450, YMargin)
+                If Player2Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Average)), CommentFont, RedBrush, 450 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player2Average)), CommentFont, BlackBrush, 450, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player3 = "") Then
-                If Player3Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Average)), CommentFont, RedFont, 500 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Average)), CommentFont, BlackFont, 500, YMargin)
+                If Player3Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Average)), CommentFont, RedBrush, 500 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player3Average)), CommentFont, BlackBrush, 500, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player4 = "") Then
-                If Player4Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Average)), CommentFont, RedFont, 550 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Average)), CommentFont, BlackFont, 550, YMargin)
+                If Player4Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Average)), CommentFont, RedBrush, 550 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player4Average)), CommentFont, BlackBrush, 550, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player5 = "") Then
-                If Player5Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Average)), CommentFont, RedFont, 600 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Average)), CommentFont, BlackFont, 600, YMargin)
+                If Player5Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Average)), CommentFont, RedBrush, 600 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player5Average)), CommentFont, BlackBrush, 600, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player6 = "") Then
-                If Player6Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Average)), CommentFont, RedFont, 650 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Average)), CommentFont, BlackFont, 650, YMargin)
+                If Player6Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Average)), CommentFont, RedBrush, 650 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player6Average)), CommentFont, BlackBrush, 650, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player7 = "") Then
-                If Player7Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Average)), CommentFont, RedFont, 700 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Average)), CommentFont, BlackFont, 700, YMargin)
+                If Player7Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Average)), CommentFont, RedBrush, 700 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player7Average)), CommentFont, BlackBrush, 700, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player8 = "") Then
-                If Player8Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Average)), CommentFont, RedFont, 750 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Average)), CommentFont, BlackFont, 750, YMargin)
+                If Player8Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Average)), CommentFont, RedBrush, 750 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player8Average)), CommentFont, BlackBrush, 750, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player9 = "") Then
-                If Player9Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Average)), CommentFont, RedFont, 800 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Average)), CommentFont, BlackFont, 800, YMargin)
+                If Player9Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Average)), CommentFont, RedBrush, 800 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player9Average)), CommentFont, BlackBrush, 800, YMargin)
             End If
             If Not (Seasons(ActiveSeasonNo).PlayersNames.Player10 = "") Then
-                If Player10Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Average)), CommentFont, RedFont, 850 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Average)), CommentFont, BlackFont, 850, YMargin)
+                If Player10Average < 0 Then e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Average)), CommentFont, RedBrush, 850 + 8, YMargin) Else e.Graphics.DrawString(ChangeToCashFormat(Convert.ToString(Player10Average)), CommentFont, BlackBrush, 850, YMargin)
             End If
             'Display the Game Details with scores for each player
             'Used to stop additional pages being printed when reporting
@@ -280,51 +280,51 @@ Partial Public Class Form1
             For TheEvent = IntHighCounter To IntLowCounter Step -1
                 ' The date is drawn at X 210 and the location at X 270. The location column shares
                 ' X 270 with the Total and Average labels.
-                e.Graphics.DrawString(Seasons(ActiveSeasonNo).Events(TheEvent).EventDate, PersonFont, BlackFont, 210, YMargin)
-                e.Graphics.DrawString(Seasons(ActiveSeasonNo).Events(TheEvent).EventLocation, PersonFont, BlackFont, 270, YMargin)
+                e.Graphics.DrawString(Seasons(ActiveSeasonNo).Events(TheEvent).EventDate, PersonFont, BlackBrush, 210, YMargin)
+                e.Graphics.DrawString(Seasons(ActiveSeasonNo).Events(TheEvent).EventLocation, PersonFont, BlackBrush, 270, YMargin)
                 'Check that all the scores are to be reported
                 'Drop down the Y Margin and print results for the next game
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player1 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount))
                     ' The colour is chosen from the parsed decimal value, not from the formatted
                     ' text, so ChangeToCashFormat does not affect which amounts turn red.
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 400 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 400, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 400 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 400, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player2 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 450 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 450, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 450 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 450, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player3 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 500 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 500, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 500 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 500, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player4 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 550 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 550, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 550 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 550, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player5 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 600 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 600, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 600 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 600, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player6 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 650 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 650, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 650 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 650, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player7 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 700 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 700, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 700 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 700, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player8 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 750 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 750, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 750 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 750, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player9 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 800 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 800, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 800 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 800, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player10 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount = "") Then
                     CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount))
-                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedFont, 850 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackFont, 850, YMargin)
+                    If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 850 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 850, YMargin)
                 End If
                 ' Each event takes a 20-unit row, whether or not any amounts were drawn on it.
                 YMargin = YMargin + 20
@@ -349,9 +349,9 @@ Partial Public Class Form1
                 MsgBox("This report is not currently available.")
             End If
         Finally
-            BlackFont.Dispose()
-            WhiteFont.Dispose()
-            RedFont.Dispose()
+            BlackBrush.Dispose()
+            WhiteBrush.Dispose()
+            RedBrush.Dispose()
             HeaderFont.Dispose()
             PersonFont.Dispose()
             CommentFont.Dispose()

@@ -40,7 +40,7 @@ Partial Public Class Form1
         Dim Font As Font
         Dim ColumnBrush As New SolidBrush(Color.White)
         ' The one black brush used for all text on the page.
-        Dim Pen As New SolidBrush(Color.Black)
+        Dim BlackBrush As New SolidBrush(Color.Black)
 
         Heading = New Font("Arial", 12, FontStyle.Bold)
         Subheading = New Font("Arial", 10, FontStyle.Bold)
@@ -283,17 +283,17 @@ Partial Public Class Form1
             Next SeasonNo
 
             'OUTPUT FINISHED LIST TO PRINTER
-            e.Graphics.DrawString("Hall Of Fame", Heading, Pen, 355, 10)
+            e.Graphics.DrawString("Hall Of Fame", Heading, BlackBrush, 355, 10)
 
             'PRINT LOGO 
             e.Graphics.DrawImage(HallOfFameLogo.Image, 355, 70, 100, 100)
 
             'PRINT TABLE HEADINGS
-            e.Graphics.DrawString("Champions", Subheading, Pen, 150, 200)
+            e.Graphics.DrawString("Champions", Subheading, BlackBrush, 150, 200)
             ' Column positions 150, 290, 430 and 570 match the x positions the rows are drawn at.
-            e.Graphics.DrawString("Amount", Subheading, Pen, 290, 200)
-            e.Graphics.DrawString("Date", Subheading, Pen, 430, 200)
-            e.Graphics.DrawString("Season", Subheading, Pen, 570, 200)
+            e.Graphics.DrawString("Amount", Subheading, BlackBrush, 290, 200)
+            e.Graphics.DrawString("Date", Subheading, BlackBrush, 430, 200)
+            e.Graphics.DrawString("Season", Subheading, BlackBrush, 570, 200)
 
             'SET FIRST AND LAST LINES
             LastLine = PrintNextLine
@@ -313,12 +313,12 @@ Partial Public Class Form1
             ' Counts down so the latest season is at the top of each page.
             For SeasonNo = LastLine To FirstLine Step -1
 
-                e.Graphics.DrawString(ChampionPlayer(SeasonNo), Font, Pen, 150, YPosition)
+                e.Graphics.DrawString(ChampionPlayer(SeasonNo), Font, BlackBrush, 150, YPosition)
                 ' The decimal is passed as text into ChangeToCashFormat. StripSpaces drops the
                 ' padding that function adds, leaving the text to start at the column x.
-                e.Graphics.DrawString(StripSpaces(ChangeToCashFormat(ChampionAmount(SeasonNo))), Font, Pen, 290, YPosition)
-                e.Graphics.DrawString(Seasons(SeasonNo).Period, Font, Pen, 430, YPosition)
-                e.Graphics.DrawString(Seasons(SeasonNo).Title, Font, Pen, 570, YPosition)
+                e.Graphics.DrawString(StripSpaces(ChangeToCashFormat(ChampionAmount(SeasonNo))), Font, BlackBrush, 290, YPosition)
+                e.Graphics.DrawString(Seasons(SeasonNo).Period, Font, BlackBrush, 430, YPosition)
+                e.Graphics.DrawString(Seasons(SeasonNo).Title, Font, BlackBrush, 570, YPosition)
                 YPosition = YPosition + 20
 
             Next SeasonNo
@@ -330,16 +330,16 @@ Partial Public Class Form1
             If PrintNextLine < 1 Then
                 'PRINT LARGEST WIN AND LOSS TOTALS
                 YPosition = YPosition + 40
-                e.Graphics.DrawString("Largest Win: -", Font, Pen, 160, YPosition)
-                e.Graphics.DrawString(WinnerString, Font, Pen, 240, YPosition)
-                e.Graphics.DrawString(StripSpaces(ChangeToCashFormat(WinAmount)), Font, Pen, 350, YPosition)
-                e.Graphics.DrawString(Seasons(WinSeasonId).Period + "   " + Seasons(WinSeasonId).Title, Font, Pen, 430, YPosition)
+                e.Graphics.DrawString("Largest Win: -", Font, BlackBrush, 160, YPosition)
+                e.Graphics.DrawString(WinnerString, Font, BlackBrush, 240, YPosition)
+                e.Graphics.DrawString(StripSpaces(ChangeToCashFormat(WinAmount)), Font, BlackBrush, 350, YPosition)
+                e.Graphics.DrawString(Seasons(WinSeasonId).Period + "   " + Seasons(WinSeasonId).Title, Font, BlackBrush, 430, YPosition)
 
                 YPosition = YPosition + 20
-                e.Graphics.DrawString("Largest Loss: -", Font, Pen, 160, YPosition)
-                e.Graphics.DrawString(LoserString, Font, Pen, 240, YPosition)
-                e.Graphics.DrawString(StripSpaces(ChangeToCashFormat(LossAmount)), Font, Pen, 350, YPosition)
-                e.Graphics.DrawString(Seasons(LossSeasonId).Period + "   " + Seasons(LossSeasonId).Title, Font, Pen, 430, YPosition)
+                e.Graphics.DrawString("Largest Loss: -", Font, BlackBrush, 160, YPosition)
+                e.Graphics.DrawString(LoserString, Font, BlackBrush, 240, YPosition)
+                e.Graphics.DrawString(StripSpaces(ChangeToCashFormat(LossAmount)), Font, BlackBrush, 350, YPosition)
+                e.Graphics.DrawString(Seasons(LossSeasonId).Period + "   " + Seasons(LossSeasonId).Title, Font, BlackBrush, 430, YPosition)
 
                 'PRINT WIN AND LOSS PICTURES
                 YPosition = YPosition - 30
@@ -364,7 +364,7 @@ Partial Public Class Form1
             Subheading.Dispose()
             Font.Dispose()
             ColumnBrush.Dispose()
-            Pen.Dispose()
+            BlackBrush.Dispose()
         End Try
 
     End Sub
