@@ -40,8 +40,7 @@ Partial Public Class Form1
             ' Any exception raised in the Try ends in this beep and message, not only a failed
             ' conversion.
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -60,8 +59,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -80,8 +78,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -100,8 +97,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -120,8 +116,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -140,8 +135,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -160,8 +154,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -180,8 +173,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -200,8 +192,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -220,8 +211,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -240,8 +230,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -260,8 +249,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -280,8 +268,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -300,8 +287,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -320,8 +306,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -340,8 +325,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -360,8 +344,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -380,8 +363,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -400,8 +382,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -420,8 +401,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -440,8 +420,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
@@ -460,8 +439,7 @@ Partial Public Class Form1
             SaveButton.Visible = True
         Catch
             Beep()
-            Dim dummy As Integer
-            dummy = MsgBox("This is not a valid amount.")
+            MsgBox("This is not a valid amount.")
         End Try
     End Sub
 
