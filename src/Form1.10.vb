@@ -275,10 +275,10 @@ Partial Public Class Form1
     ''' must change with it or old drawing will show at the edges.
     ''' </summary>
     Private Sub ClearReportArea()
-        Dim REportBackground As New Drawing.SolidBrush(Drawing.Color.LimeGreen)
+        Dim ReportBackground As New Drawing.SolidBrush(Drawing.Color.LimeGreen)
         'Draw the scroll area background
-        GraphicsChart.FillRectangle(REportBackground, 80, 200, 752, 392)
-        REportBackground.Dispose()
+        GraphicsChart.FillRectangle(ReportBackground, 80, 200, 752, 392)
+        ReportBackground.Dispose()
     End Sub
 
     ''' <summary>
