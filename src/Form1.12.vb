@@ -67,7 +67,7 @@ Partial Public Class Form1
         UpdateRowDisplayed = Seasons(ActiveSeasonNo).UpdateEventDisplayed
         ' Hides scrolling down once the first row shown reaches five past the last event. For
         ' example, with 10 events, rows 15 and up hide it.
-        If UpdateRowDisplayed >= Seasons(ActiveSeasonNo).NoOfEvents + 5 Then
+        If UpdateRowDisplayed >= Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents Then
             ScrollDown.Visible = False
         Else
             ScrollDown.Visible = True
@@ -195,7 +195,7 @@ Partial Public Class Form1
                     If NoOfSeasons > 0 Then SaveButton.Visible = True
                     ' Save is only offered when a season exists to overwrite. Save as new is only
                     ' offered while there are fewer than 50 seasons.
-                    If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                    If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
                 End If
             End If
         Catch
@@ -215,7 +215,7 @@ Partial Public Class Form1
             ' When SaveDisabled is set, the change is still recorded, but no save button is shown.
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -228,7 +228,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -239,7 +239,7 @@ Partial Public Class Form1
         ChangeMade = True
         If SaveDisabled = False Then
             If NoOfSeasons > 0 Then SaveButton.Visible = True
-            If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+            If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
         End If
         ' The file name is appended with no separator, so RootFileDirectory must end with one. The
         ' flag is set even if this logo was already chosen. LogoOnOff is not touched.
@@ -252,7 +252,7 @@ Partial Public Class Form1
         ChangeMade = True
         If SaveDisabled = False Then
             If NoOfSeasons > 0 Then SaveButton.Visible = True
-            If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+            If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
         End If
         Seasons(ActiveSeasonNo).LogoImage = (RootFileDirectory + "Logo2.jpg")
 
@@ -263,7 +263,7 @@ Partial Public Class Form1
         ChangeMade = True
         If SaveDisabled = False Then
             If NoOfSeasons > 0 Then SaveButton.Visible = True
-            If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+            If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
         End If
         Seasons(ActiveSeasonNo).LogoImage = (RootFileDirectory + "Logo3.jpg")
 
@@ -274,7 +274,7 @@ Partial Public Class Form1
         ChangeMade = True
         If SaveDisabled = False Then
             If NoOfSeasons > 0 Then SaveButton.Visible = True
-            If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+            If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
         End If
         Seasons(ActiveSeasonNo).LogoImage = (RootFileDirectory + "Logo4.jpg")
 
@@ -286,7 +286,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
             ' ChangeMade and the save buttons are set above, before this dialog, so they stay set
             ' even if the dialog is cancelled or the file fails to open.
@@ -313,14 +313,14 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         ElseIf Seasons(ActiveSeasonNo).LogoOnOff = "y" And LogoCheckBox.Checked = False Then
             Seasons(ActiveSeasonNo).LogoOnOff = "n"c
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -333,7 +333,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -346,7 +346,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -359,7 +359,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -372,7 +372,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -385,7 +385,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -398,7 +398,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -411,7 +411,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -424,7 +424,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -437,7 +437,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 
@@ -450,7 +450,7 @@ Partial Public Class Form1
             ChangeMade = True
             If SaveDisabled = False Then
                 If NoOfSeasons > 0 Then SaveButton.Visible = True
-                If NoOfSeasons < 50 Then SaveAsNewButton.Visible = True
+                If NoOfSeasons < MaxSeasons Then SaveAsNewButton.Visible = True
             End If
         End If
 

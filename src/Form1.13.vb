@@ -56,10 +56,10 @@ Partial Public Class Form1
                 Seasons(ActiveSeasonNo).PlayersNames.Player10 + ","
             PrintLine(1, EncryptionModule.EncryptString(t))
             'save the events
-            If Seasons(ActiveSeasonNo).NoOfEvents + 5 >= 100 Then
-                y = 100
+            If Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents >= MaxEvents Then
+                y = MaxEvents
             Else
-                y = Seasons(ActiveSeasonNo).NoOfEvents + 5
+                y = Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents
             End If
             For x = 1 To y
                 ' A slot is written only if its location or at least one of its ten amounts has
@@ -120,8 +120,8 @@ Partial Public Class Form1
             If ChangeValid = False Then
                 Exit Sub
             End If
-            If NoOfSeasons = 50 Then
-                MsgBox("The maximum number of seasons, which is " & 50 & ", has been reached.")
+            If NoOfSeasons = MaxSeasons Then
+                MsgBox("The maximum number of seasons, which is " & MaxSeasons & ", has been reached.")
                 Exit Sub
             Else
                 'save the scoresheet identity details
@@ -228,14 +228,14 @@ Partial Public Class Form1
             ' report 1 the left arrow shows Report8.jpg and the right arrow Report2.jpg.
             ReportNo = ReportNo - 1
             If ReportNo < 1 Then
-                ReportNo = 8
+                ReportNo = NoOfReports
             End If
             LeftValue = ReportNo - 1
             If LeftValue < 1 Then
-                LeftValue = 8
+                LeftValue = NoOfReports
             End If
             RightValue = ReportNo + 1
-            If RightValue > 8 Then
+            If RightValue > NoOfReports Then
                 RightValue = 1
             End If
             Dim graphicDetails As String
@@ -314,15 +314,15 @@ Partial Public Class Form1
             ' This wraps from report 8 to 1, and the neighbour images follow the same rule as
             ' moving left.
             ReportNo = ReportNo + 1
-            If ReportNo > 8 Then
+            If ReportNo > NoOfReports Then
                 ReportNo = 1
             End If
             LeftValue = ReportNo - 1
             If LeftValue < 1 Then
-                LeftValue = 8
+                LeftValue = NoOfReports
             End If
             RightValue = ReportNo + 1
-            If RightValue > 8 Then
+            If RightValue > NoOfReports Then
                 RightValue = 1
             End If
             Dim graphicDetails As String
@@ -395,7 +395,7 @@ Partial Public Class Form1
             Seasons(ActiveSeasonNo).UpdateEventDisplayed = UpdateRowDisplayed
             ' The update view may scroll up to five rows past the last event so new events can be
             ' typed in. With 12 events, scroll down is hidden once the row reaches 17.
-            If UpdateRowDisplayed >= Seasons(ActiveSeasonNo).NoOfEvents + 5 Then
+            If UpdateRowDisplayed >= Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents Then
                 ScrollDown.Visible = False
             Else
                 ScrollDown.Visible = True
@@ -433,7 +433,7 @@ Partial Public Class Form1
             ' ScrollUp is hidden at row 1, so the row does not drop below 1 here.
             UpdateRowDisplayed = UpdateRowDisplayed - 1
             Seasons(ActiveSeasonNo).UpdateEventDisplayed = UpdateRowDisplayed
-            If UpdateRowDisplayed >= Seasons(ActiveSeasonNo).NoOfEvents + 5 Then
+            If UpdateRowDisplayed >= Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents Then
                 ScrollDown.Visible = False
             Else
                 ScrollDown.Visible = True

@@ -39,7 +39,7 @@ Partial Public Class Form1
             Dim j As Integer
             For ISeasonCounter = 1 To NoOfSeasons
                 'reset the value of every array item to zero,and every season
-                For j = 1 To 10
+                For j = 1 To MaxPlayers
                     ' Totals and names are rebuilt for each season, because a player slot can
                     ' belong to a different person in another season.
                     Player(j) = 0
@@ -226,7 +226,7 @@ Partial Public Class Form1
                 ' The season's maximum starts at zero and the comparison is strict, so a season
                 ' where no total is above zero gets no champion: the name stays Nothing and the
                 ' amount 0. On a tie the lower-numbered player keeps the title.
-                For j = 1 To 10
+                For j = 1 To MaxPlayers
                     If Player(j) > ArrayOfMaxPoints(ISeasonCounter) Then
                         ArrayOfMaxPoints(ISeasonCounter) = Player(j)
                         ArrayOfMaxPlayer(ISeasonCounter) = PlayerName(j)

@@ -88,11 +88,11 @@ Partial Public Class Form1
         Try
 
 
-            For playerNo = 1 To 10
+            For playerNo = 1 To MaxPlayers
                 ' Each player can hold at most 100 scores, in elements 1 to 100; element 0 is not
                 ' used.
-                ReDim ReportDetails(playerNo).PlayerAmounts(100)
-                For i = 1 To 100
+                ReDim ReportDetails(playerNo).PlayerAmounts(MaxEvents)
+                For i = 1 To MaxEvents
                     ReportDetails(playerNo).PlayerAmounts(i) = 0
                 Next
             Next
@@ -1091,7 +1091,7 @@ Partial Public Class Form1
 
             ' A value above maximum is positive, so it cannot also be below minimum, which starts
             ' at 0; the Else is therefore enough.
-            For i = 1 To 10
+            For i = 1 To MaxPlayers
                 If ReportDetails(i).Mean > maximum Then
                     maximum = ReportDetails(i).Mean
                 Else
@@ -1223,7 +1223,7 @@ Partial Public Class Form1
             ' are contiguous. playerNo never exceeds i, so no slot is overwritten before it is
             ' read. Only the name and the four statistics move; PlayerAmounts and Frequency stay
             ' where they were and are not read after this.
-            For i = 1 To 10
+            For i = 1 To MaxPlayers
                 If ReportDetails(i).PlayerName <> "" Then
                     playerNo = playerNo + 1
                     ReportDetails(playerNo).PlayerName = ReportDetails(i).PlayerName

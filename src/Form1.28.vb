@@ -26,11 +26,11 @@ Partial Public Class Form1
             '
             'Initialize Arrays
             '
-            For counter = 1 To 10
+            For counter = 1 To MaxPlayers
                 ' Upper bound 100 gives slots 0 to 100, and scores use 1 to 100. A player with
                 ' more than 100 counted events indexes past the end, which lands in the Catch.
-                ReDim player(counter).PlayerAmounts(100)
-                For count2 = 1 To 100
+                ReDim player(counter).PlayerAmounts(MaxEvents)
+                For count2 = 1 To MaxEvents
                     player(counter).PlayerAmounts(count2) = 0
                 Next
             Next
@@ -1163,7 +1163,7 @@ Partial Public Class Form1
             ' All ten slots are scanned, including players with no scores, whose statistics were
             ' never assigned. Standard deviation is never negative, so it can only raise the
             ' maximum.
-            For countmm = 1 To 10
+            For countmm = 1 To MaxPlayers
                 If player(countmm).Mean > maximum Then
                     maximum = player(countmm).Mean
                 ElseIf player(countmm).Mean < minimum Then
@@ -1279,7 +1279,7 @@ Partial Public Class Form1
             ' Packs the named players into slots 1 to count, in order, so the columns have no
             ' gaps. It copies only the fields drawn below: Frequency and PlayerAmounts stay
             ' behind, and slots above count keep stale values that are never drawn.
-            For counta = 1 To 10
+            For counta = 1 To MaxPlayers
                 ' A name is set only if the player had at least one scored event, so players with
                 ' a name but no scores get no column.
                 If player(counta).PlayerName <> "" Then

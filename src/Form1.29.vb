@@ -63,12 +63,12 @@ Partial Public Class Form1
 
 		Try
 			'Set each of the players' amounts to zero(0).
-			For i = 1 To 10 Step 1
+			For i = 1 To MaxPlayers Step 1
 				' Results are stored from index 1 up to 100. A player with more than 100 recorded
 				' results raises an exception, which the Catch below turns into the "not
 				' available" message.
-				Player1Details(i).PlayerAmounts = New Decimal(100) {}
-				For j = 1 To 100 Step 1
+				Player1Details(i).PlayerAmounts = New Decimal(MaxEvents) {}
+				For j = 1 To MaxEvents Step 1
 					Player1Details(i).PlayerAmounts(j) = 0
 				Next
 			Next
@@ -1246,7 +1246,7 @@ Partial Public Class Form1
 			' target slot is never above i, so no slot is overwritten before it has been read.
 			' Only the fields the charts read are moved. Slots above PlayersFound keep their old
 			' data and nothing below reads them.
-			For i = 1 To 10 Step 1
+			For i = 1 To MaxPlayers Step 1
 				' A name is only set when the player has at least one recorded result. A named
 				' player with no results is therefore dropped from the key and the charts, and the
 				' next player moves up to take that colour.

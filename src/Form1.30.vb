@@ -37,10 +37,10 @@ Partial Public Class Form1
 
             ' Players are held in slots 1 to 10 and their amounts in slots 1 to 100. Index 0 of
             ' both arrays stays unused.
-            For i = 1 To 10
+            For i = 1 To MaxPlayers
                 'Redimension the Report_Details
                 ReportData(i).NoOfEvents = 0
-                ReDim ReportData(i).PlayerAmounts(100)
+                ReDim ReportData(i).PlayerAmounts(MaxEvents)
             Next
 
             ' Put the scores for each player into an array for each player
@@ -116,7 +116,7 @@ Partial Public Class Form1
 
             'For each player, calculate the Hinge, Whisker & Fence 
 
-            For i = 1 To 10
+            For i = 1 To MaxPlayers
 
                 ' Only players with seven or more amounts get statistics here, and the drawing
                 ' loop uses the same test. Players with fewer amounts still get a name on the X
@@ -211,7 +211,7 @@ Partial Public Class Form1
             ' fewer than 7.
             miny = 0
 
-            For i = 1 To 10
+            For i = 1 To MaxPlayers
 
                 For j = 1 To ReportData(i).NoOfEvents
 
@@ -315,7 +315,7 @@ Partial Public Class Form1
             ' never exceeds Counter, so each slot is read before it is overwritten. This copies
             ' the statistics already worked out, so it has to follow them. Slots above Counter1
             ' keep their old contents and are not drawn.
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 If ReportData(Counter).PlayerName <> "" Then
 
                     ' Add the players to the array

@@ -76,15 +76,15 @@ Partial Public Class Form1
 
             m = 0
 
-            For j = 1 To 10
+            For j = 1 To MaxPlayers
 
                 data(j).NoOfEvents = 0
                 data(j).Mode = 0
                 data(j).Frequency = 0
                 ' Slot 0 is never used. A player with more than 100 entries overruns this array,
                 ' and the whole page falls to the Catch.
-                ReDim data(j).PlayerAmounts(100)
-                For k = 1 To 100
+                ReDim data(j).PlayerAmounts(MaxEvents)
+                For k = 1 To MaxEvents
                     data(j).PlayerAmounts(k) = 0
                 Next k
 
@@ -181,7 +181,7 @@ Partial Public Class Form1
 
             ' m counts players with at least one recorded amount. It sets the legend size and the
             ' number of plotted lines.
-            For j = 1 To 10
+            For j = 1 To MaxPlayers
 
                 If data(j).PlayerName <> "" Then m = m + 1
 
@@ -192,7 +192,7 @@ Partial Public Class Form1
             LowAmount = 0
             HighAmount = 0
 
-            For j = 1 To 10
+            For j = 1 To MaxPlayers
 
                 ReDim data(j).ClassIntervals(9)
                 For k = 0 To 9
@@ -274,7 +274,7 @@ Partial Public Class Form1
 
             XStart = 240
 
-            For j = 1 To 10
+            For j = 1 To MaxPlayers
 
                 If data(j).NoOfEvents > 0 Then
 
@@ -301,7 +301,7 @@ Partial Public Class Form1
             ' HighAmount is reused from here on as the largest band count across all players.
             HighAmount = 0
 
-            For j = 1 To 10
+            For j = 1 To MaxPlayers
                 For k = 0 To 9
 
                     If data(j).ClassIntervals(k) > HighAmount Then
@@ -445,7 +445,7 @@ Partial Public Class Form1
 
                 ' This packs players with a name into slots 1 to m, so the plot loop over 1 to m
                 ' and BrushArray(j) follow the legend order.
-                For j = 1 To 10
+                For j = 1 To MaxPlayers
 
                     If data(j).PlayerName <> "" Then
 

@@ -212,8 +212,8 @@ Partial Public Class Form1
         ' Event slots with no data show today's date rather than an empty string.
         EmptyDate = DateOnly(Date.Today)
         ' Index 0 is reset but never filled from a file. Loaded seasons start at 1.
-        ReDim Seasons(50)
-        For SeasonNo As Integer = 0 To 50
+        ReDim Seasons(MaxSeasons)
+        For SeasonNo As Integer = 0 To MaxSeasons
             Seasons(SeasonNo).Title = ""
             Seasons(SeasonNo).Period = ""
             Seasons(SeasonNo).LogoImage = ""
@@ -234,9 +234,9 @@ Partial Public Class Form1
             Seasons(SeasonNo).UpdateEventDisplayed = 0
             Seasons(SeasonNo).ReportEventDisplayed = 0
             ' Events(0) is allocated but never initialised. Event numbers run from 1 to 100.
-            ReDim Seasons(SeasonNo).Events(100)
+            ReDim Seasons(SeasonNo).Events(MaxEvents)
 
-            For EventNo As Integer = 1 To 100
+            For EventNo As Integer = 1 To MaxEvents
                 Seasons(SeasonNo).Events(EventNo).EventDate = EmptyDate
                 Seasons(SeasonNo).Events(EventNo).EventLocation = ""
                 Seasons(SeasonNo).Events(EventNo).Player1Amount = ""
@@ -258,7 +258,7 @@ Partial Public Class Form1
             Dim NoOfEvents As Integer
             ' Files are probed in order, and the first FileOpen that fails jumps to the Catch and
             ' ends the scan. A gap such as a missing SeasonFile3.dat hides every later file.
-            For SeasonNo As Integer = 1 To 50
+            For SeasonNo As Integer = 1 To MaxSeasons
                 Dim SeasonFileName As String = RootFileDirectory & "SeasonFile" & Convert.ToString(SeasonNo) & ".dat"
                 FileOpen(1, SeasonFileName, OpenMode.Input)
                 SeasonExists = True
@@ -366,7 +366,7 @@ Partial Public Class Form1
                         Seasons(ActiveSeasonNo).PlayersNames.Player10 = SeasonString1.Remove(Comma, SeasonString1.Length - Comma)
                     Else
                         ' Any other type is an event record: date, location, then ten
-                        ' comma-terminated amounts. A 101st event indexes past Events(100) and
+                        ' comma-terminated amounts. A 101st event indexes past Events(MaxEvents) and
                         ' throws, which stops all further loading.
                         NoOfEvents = NoOfEvents + 1
                         Comma = SeasonString.IndexOf(",")
@@ -436,8 +436,8 @@ Partial Public Class Form1
                         Seasons(ActiveSeasonNo).UpdateEventDisplayed = NoOfEvents + 1
                         ' UpdateEventDisplayed points to the next empty slot. It stays at 100 once
                         ' all slots are used, because there is no slot 101.
-                        If Seasons(ActiveSeasonNo).UpdateEventDisplayed >= 100 Then
-                            Seasons(ActiveSeasonNo).UpdateEventDisplayed = 100
+                        If Seasons(ActiveSeasonNo).UpdateEventDisplayed >= MaxEvents Then
+                            Seasons(ActiveSeasonNo).UpdateEventDisplayed = MaxEvents
 
                         End If
 

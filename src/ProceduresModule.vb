@@ -90,10 +90,10 @@ Module ProceduresModule
                     ' Also checks five rows past the last recorded game, never going past row 100.
                     ' For example, 12 games checks rows 1 to 17, and 97 games checks rows 1 to
                     ' 100.
-                    If Seasons(ActiveSeasonNo).NoOfEvents + 5 >= 100 Then
-                        EventNo = 100
+                    If Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents >= MaxEvents Then
+                        EventNo = MaxEvents
                     Else
-                        EventNo = Seasons(ActiveSeasonNo).NoOfEvents + 5
+                        EventNo = Seasons(ActiveSeasonNo).NoOfEvents + MaxNewEvents
                     End If
 
                     ' Rows start at 1. A failure does not stop the loop, so several messages can

@@ -29,11 +29,11 @@ Module ReportProcedures
 		' Slots 1 to 10 hold players 1 to 10, and slot 0 is never used.
 		Dim ReportArray(10) As ReportDetails
 		Try
-			For Incrementd1 = 1 To 10
+			For Incrementd1 = 1 To MaxPlayers
 				' Each player gets room for 100 scores in slots 1 to 100. A player with more than
 				' 100 counted scores goes out of bounds, and the error lands in the Catch block.
-				ReDim ReportArray(Incrementd1).PlayerAmounts(100)
-				For Incrementd2 = 1 To 100
+				ReDim ReportArray(Incrementd1).PlayerAmounts(MaxEvents)
+				For Incrementd2 = 1 To MaxEvents
 					ReportArray(Incrementd1).PlayerAmounts(Incrementd2) = CDec(0)
 				Next Incrementd2
 			Next Incrementd1
@@ -1160,7 +1160,7 @@ Module ReportProcedures
 				' holding mode counts.
 				Largest = 0
 				Smallest = 0
-				For Incrementd = 1 To 10
+				For Incrementd = 1 To MaxPlayers
 					
 					' Slots of players with no scores still take part, with their values of 0.
 					If ReportArray(Incrementd).Mean > Largest Then
@@ -1316,7 +1316,7 @@ Module ReportProcedures
 				' PlayerAmounts and Frequency in the low slots still belong to the original
 				' players.
 				Counter1 = 0
-				For Incrementd = 1 To 10
+				For Incrementd = 1 To MaxPlayers
 					If Not ReportArray(Incrementd).PlayerName = "" Then
 						Counter1 = Counter1 + 1
 						ReportArray(Counter1).PlayerName = ReportArray(Incrementd).PlayerName

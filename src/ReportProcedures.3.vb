@@ -49,12 +49,12 @@ Partial Module ReportProcedures
 
             'initialize array
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 ' A bound of 100 gives indices 0 to 100, and index 0 is never used. Each player
                 ' therefore holds up to 100 amounts, and a 101st raises an exception that the
                 ' Catch handles.
-                ReDim PlayersDetails(Counter).PlayerAmounts(100)
-                For Counter2 = 1 To 100
+                ReDim PlayersDetails(Counter).PlayerAmounts(MaxEvents)
+                For Counter2 = 1 To MaxEvents
                     PlayersDetails(Counter).PlayerAmounts(Counter2) = 0
                 Next Counter2
             Next Counter
@@ -1113,7 +1113,7 @@ Partial Module ReportProcedures
 
             'find the minimum and maximum values of the mean, median, mode and standard deviation
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
 
                 ' Both extremes start at 0, so the chart range always includes zero and
                 ' HighestAmount >= 0 >= LowestAmount holds throughout. A value therefore cannot be
@@ -1241,7 +1241,7 @@ Partial Module ReportProcedures
             ' is written into it. Only the name and the four statistics move. PlayerAmounts and
             ' Frequency stay in their original slots and no longer match the names after this
             ' loop. Slots above NumberOfPlayers keep their old values but are never drawn.
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 If PlayersDetails(Counter).PlayerName <> "" Then
                     NumberOfPlayers = NumberOfPlayers + 1
                     PlayersDetails(NumberOfPlayers).PlayerName = PlayersDetails(Counter).PlayerName

@@ -58,12 +58,12 @@ Partial Module ReportProcedures
         Try
 
             'initialise declared variable details
-            For j = 1 To 10
+            For j = 1 To MaxPlayers
                 ' Each player may hold at most 100 amounts, in positions 1 to 100; position 0 is
                 ' never used. A 101st amount for one player makes the store in the event loop go
                 ' out of range, and the Catch then shows the message instead of the report.
-                ReDim PlayerData(j).PlayerAmounts(100)
-                For i = 1 To 100
+                ReDim PlayerData(j).PlayerAmounts(MaxEvents)
+                For i = 1 To MaxEvents
                     PlayerData(j).PlayerAmounts(i) = 0
                 Next
             Next
@@ -1206,7 +1206,7 @@ Partial Module ReportProcedures
             ' original slots, and slots above TempNoPlayers keep old values but are never read
             ' afterwards. Colours follow the new position: if only players 1 and 3 have scores,
             ' player 3 is drawn with the second (blue) brush.
-            For i = 1 To 10
+            For i = 1 To MaxPlayers
                 If PlayerData(i).PlayerName <> "" Then
                     TempNoPlayers = TempNoPlayers + 1
                     PlayerData(TempNoPlayers).PlayerName = PlayerData(i).PlayerName

@@ -37,11 +37,11 @@ Partial Module ReportProcedures
 
             'Defalt Values
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 DistributionArray(Counter).NoOfEvents = 0
                 ' Amounts are stored from index 1, so at most 100 per player fit. One more raises
                 ' an exception that ends in the Catch message.
-                ReDim DistributionArray(Counter).PlayerAmounts(100)
+                ReDim DistributionArray(Counter).PlayerAmounts(MaxEvents)
             Next
 
             'Rempve empty 'blank' list items 
@@ -103,7 +103,7 @@ Partial Module ReportProcedures
 
             'Sort/rank into ascending order, values into new array and descriptive data
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 ' Statistics are computed only for players with at least 7 amounts. Fewer than
                 ' that leaves Median, hinges and whiskers at zero, and no box is drawn for them.
                 If DistributionArray(Counter).NoOfEvents >= 7 Then
@@ -170,7 +170,7 @@ Partial Module ReportProcedures
 
             ' Min and max start at 0, so the scale always includes zero. All amounts count here,
             ' including those of players with too few events for a box.
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 For ListCounter = 1 To CInt(DistributionArray(Counter).NoOfEvents)
                     If DistributionArray(Counter).PlayerAmounts(ListCounter) > MaxPlayerAmount Then
                         MaxPlayerAmount = DistributionArray(Counter).PlayerAmounts(ListCounter)
@@ -237,7 +237,7 @@ Partial Module ReportProcedures
             ' This moves named players down into slots 1..PlayerCount so their x positions have no
             ' gaps. PlayerCount never exceeds Counter, so a source slot is read before anything
             ' overwrites it. A name is set only when the player has at least one amount.
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 If DistributionArray(Counter).PlayerName <> "" Then
                     PlayerCount = PlayerCount + 1
                     DistributionArray(PlayerCount).PlayerName = DistributionArray(Counter).PlayerName

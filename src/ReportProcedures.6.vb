@@ -50,14 +50,14 @@ Partial Module ReportProcedures
 
             NoOfPlayers = 0
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 Table(Counter).NoOfEvents = 0
                 Table(Counter).Mode = 0
                 Table(Counter).Frequency = 0
                 ' Amounts go in slots 1 to NoOfEvents. A player with more than 100 filled amounts
                 ' overruns this array, and the exception ends in the Catch.
-                ReDim Table(Counter).PlayerAmounts(100)
-                For SubCounter = 1 To 100
+                ReDim Table(Counter).PlayerAmounts(MaxEvents)
+                For SubCounter = 1 To MaxEvents
                     Table(Counter).PlayerAmounts(SubCounter) = 0
                 Next
             Next
@@ -118,7 +118,7 @@ Partial Module ReportProcedures
                 End If
             Next
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 If Table(Counter).PlayerName <> "" Then
                     NoOfPlayers += 1
                 End If
@@ -129,7 +129,7 @@ Partial Module ReportProcedures
             LowPoint = 0
             HighPoint = 0
 
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 ReDim Table(Counter).ClassIntervals(9)
                 For SubCounter = 0 To 9
                     Table(Counter).ClassIntervals(SubCounter) = 0
@@ -199,7 +199,7 @@ Partial Module ReportProcedures
             ' X of the frequency axis and of the first class tick. Later ticks are X = 74 px
             ' apart.
             ClassCrest = 130
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 If Table(Counter).NoOfEvents > 0 Then
                     For SubCounter = 0 To Table(Counter).NoOfModes - 1
                         For ModeCounter = 0 To 9
@@ -216,7 +216,7 @@ Partial Module ReportProcedures
             ' HighPoint is reused here as the largest class count over all players. This sets the
             ' scale of the frequency axis.
             HighPoint = 0
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 For SubCounter = 0 To 9
                     If Table(Counter).ClassIntervals(SubCounter) > HighPoint Then
                         HighPoint = Table(Counter).ClassIntervals(SubCounter)
@@ -250,7 +250,7 @@ Partial Module ReportProcedures
 
             ' Moves each named player down to the next slot from 1, so curve N is drawn with
             ' IntervalColour(N) and matches its legend row.
-            For Counter = 1 To 10
+            For Counter = 1 To MaxPlayers
                 If Table(Counter).PlayerName <> "" Then
                     NoOfPlayers += 1
                     Table(NoOfPlayers).PlayerName = Table(Counter).PlayerName
