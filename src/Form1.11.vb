@@ -75,21 +75,21 @@ Partial Public Class Form1
             Date1.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).EventDate)
             ' No format is passed to Convert.ToString. The location and the amounts appear in the
             ' default text form of whatever type they are stored as.
-            Location1.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).EventLocation)
+            Location1.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).EventLocation
             ' Text goes into all ten boxes whether or not they were made visible above. A hidden
             ' box therefore still holds this event's amount for that player slot.
-            Amount1a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player1Amount)
-            Amount1b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player2Amount)
-            Amount1c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player3Amount)
-            Amount1d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player4Amount)
-            Amount1e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player5Amount)
-            Amount1f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player6Amount)
-            Amount1g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player7Amount)
-            Amount1h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player8Amount)
-            Amount1i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player9Amount)
+            Amount1a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player1Amount
+            Amount1b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player2Amount
+            Amount1c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player3Amount
+            Amount1d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player4Amount
+            Amount1e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player5Amount
+            Amount1f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player6Amount
+            Amount1g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player7Amount
+            Amount1h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player8Amount
+            Amount1i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player9Amount
             ' Row 1 always holds the event at UpdateRowDisplayed itself, so it shows the newest
             ' event whenever the count is above zero.
-            Amount1j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player10Amount)
+            Amount1j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player10Amount
         End If
         ' Row 2 reads offset 1 and needs a count of at least 2. It shows the event just before the
         ' newest. With UpdateRowDisplayed = 2 that is event 1, and the row 3 test fails because 2
@@ -131,17 +131,17 @@ Partial Public Class Form1
             ' rule applies here as on row 1: unparseable text throws and leaves rows 3 to 18 as
             ' they were.
             Date2.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).EventDate)
-            Location2.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).EventLocation)
-            Amount2a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player1Amount)
-            Amount2b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player2Amount)
-            Amount2c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player3Amount)
-            Amount2d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player4Amount)
-            Amount2e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player5Amount)
-            Amount2f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player6Amount)
-            Amount2g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player7Amount)
-            Amount2h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player8Amount)
-            Amount2i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player9Amount)
-            Amount2j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player10Amount)
+            Location2.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).EventLocation
+            Amount2a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player1Amount
+            Amount2b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player2Amount
+            Amount2c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player3Amount
+            Amount2d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player4Amount
+            Amount2e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player5Amount
+            Amount2f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player6Amount
+            Amount2g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player7Amount
+            Amount2h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player8Amount
+            Amount2i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player9Amount
+            Amount2j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player10Amount
             ' Row 3 reads offset 2 and needs a count of at least 3. With UpdateRowDisplayed = 3 it
             ' shows event 1. With 10 it shows event 8.
             If UpdateRowDisplayed - 2 > 0 Then
@@ -178,17 +178,17 @@ Partial Public Class Form1
                     Amount3j.Visible = True
                 End If
                 Date3.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).EventDate)
-                Location3.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).EventLocation)
-                Amount3a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player1Amount)
-                Amount3b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player2Amount)
-                Amount3c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player3Amount)
-                Amount3d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player4Amount)
-                Amount3e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player5Amount)
-                Amount3f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player6Amount)
-                Amount3g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player7Amount)
-                Amount3h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player8Amount)
-                Amount3i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player9Amount)
-                Amount3j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player10Amount)
+                Location3.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).EventLocation
+                Amount3a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player1Amount
+                Amount3b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player2Amount
+                Amount3c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player3Amount
+                Amount3d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player4Amount
+                Amount3e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player5Amount
+                Amount3f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player6Amount
+                Amount3g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player7Amount
+                Amount3h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player8Amount
+                Amount3i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player9Amount
+                Amount3j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player10Amount
                 ' Row 4 reads offset 3 and needs a count of at least 4. A count of exactly 4 fills
                 ' rows 1 to 4 with events 4, 3, 2 and 1, then stops before row 5.
                 If UpdateRowDisplayed - 3 > 0 Then
@@ -225,17 +225,17 @@ Partial Public Class Form1
                         Amount4j.Visible = True
                     End If
                     Date4.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).EventDate)
-                    Location4.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).EventLocation)
-                    Amount4a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player1Amount)
-                    Amount4b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player2Amount)
-                    Amount4c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player3Amount)
-                    Amount4d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player4Amount)
-                    Amount4e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player5Amount)
-                    Amount4f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player6Amount)
-                    Amount4g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player7Amount)
-                    Amount4h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player8Amount)
-                    Amount4i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player9Amount)
-                    Amount4j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player10Amount)
+                    Location4.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).EventLocation
+                    Amount4a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player1Amount
+                    Amount4b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player2Amount
+                    Amount4c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player3Amount
+                    Amount4d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player4Amount
+                    Amount4e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player5Amount
+                    Amount4f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player6Amount
+                    Amount4g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player7Amount
+                    Amount4h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player8Amount
+                    Amount4i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player9Amount
+                    Amount4j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player10Amount
                     ' Row 5 reads offset 4. With a count of 5 it shows event 1, and the row 6 test
                     ' fails because 5 - 5 = 0.
                     If UpdateRowDisplayed - 4 > 0 Then
@@ -272,17 +272,17 @@ Partial Public Class Form1
                             Amount5j.Visible = True
                         End If
                         Date5.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).EventDate)
-                        Location5.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).EventLocation)
-                        Amount5a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player1Amount)
-                        Amount5b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player2Amount)
-                        Amount5c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player3Amount)
-                        Amount5d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player4Amount)
-                        Amount5e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player5Amount)
-                        Amount5f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player6Amount)
-                        Amount5g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player7Amount)
-                        Amount5h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player8Amount)
-                        Amount5i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player9Amount)
-                        Amount5j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player10Amount)
+                        Location5.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).EventLocation
+                        Amount5a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player1Amount
+                        Amount5b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player2Amount
+                        Amount5c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player3Amount
+                        Amount5d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player4Amount
+                        Amount5e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player5Amount
+                        Amount5f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player6Amount
+                        Amount5g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player7Amount
+                        Amount5h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player8Amount
+                        Amount5i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player9Amount
+                        Amount5j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player10Amount
                         ' Row 6 reads offset 5 and needs a count of at least 6. With
                         ' UpdateRowDisplayed = 20 this row shows event 15.
                         If UpdateRowDisplayed - 5 > 0 Then
@@ -319,17 +319,17 @@ Partial Public Class Form1
                                 Amount6j.Visible = True
                             End If
                             Date6.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).EventDate)
-                            Location6.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).EventLocation)
-                            Amount6a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player1Amount)
-                            Amount6b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player2Amount)
-                            Amount6c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player3Amount)
-                            Amount6d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player4Amount)
-                            Amount6e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player5Amount)
-                            Amount6f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player6Amount)
-                            Amount6g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player7Amount)
-                            Amount6h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player8Amount)
-                            Amount6i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player9Amount)
-                            Amount6j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player10Amount)
+                            Location6.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).EventLocation
+                            Amount6a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player1Amount
+                            Amount6b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player2Amount
+                            Amount6c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player3Amount
+                            Amount6d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player4Amount
+                            Amount6e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player5Amount
+                            Amount6f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player6Amount
+                            Amount6g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player7Amount
+                            Amount6h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player8Amount
+                            Amount6i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player9Amount
+                            Amount6j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player10Amount
                             ' Row 7 reads offset 6. With a count of 7 it shows event 1. With 12 it
                             ' shows event 6.
                             If UpdateRowDisplayed - 6 > 0 Then
@@ -366,17 +366,17 @@ Partial Public Class Form1
                                     Amount7j.Visible = True
                                 End If
                                 Date7.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).EventDate)
-                                Location7.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).EventLocation)
-                                Amount7a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player1Amount)
-                                Amount7b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player2Amount)
-                                Amount7c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player3Amount)
-                                Amount7d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player4Amount)
-                                Amount7e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player5Amount)
-                                Amount7f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player6Amount)
-                                Amount7g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player7Amount)
-                                Amount7h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player8Amount)
-                                Amount7i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player9Amount)
-                                Amount7j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player10Amount)
+                                Location7.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).EventLocation
+                                Amount7a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player1Amount
+                                Amount7b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player2Amount
+                                Amount7c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player3Amount
+                                Amount7d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player4Amount
+                                Amount7e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player5Amount
+                                Amount7f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player6Amount
+                                Amount7g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player7Amount
+                                Amount7h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player8Amount
+                                Amount7i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player9Amount
+                                Amount7j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player10Amount
                                 ' Row 8 reads offset 7 and needs a count of 8 or more. With 9,
                                 ' this row shows event 2 and row 9 shows event 1.
                                 If UpdateRowDisplayed - 7 > 0 Then
@@ -413,17 +413,17 @@ Partial Public Class Form1
                                         Amount8j.Visible = True
                                     End If
                                     Date8.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).EventDate)
-                                    Location8.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).EventLocation)
-                                    Amount8a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player1Amount)
-                                    Amount8b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player2Amount)
-                                    Amount8c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player3Amount)
-                                    Amount8d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player4Amount)
-                                    Amount8e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player5Amount)
-                                    Amount8f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player6Amount)
-                                    Amount8g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player7Amount)
-                                    Amount8h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player8Amount)
-                                    Amount8i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player9Amount)
-                                    Amount8j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player10Amount)
+                                    Location8.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).EventLocation
+                                    Amount8a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player1Amount
+                                    Amount8b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player2Amount
+                                    Amount8c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player3Amount
+                                    Amount8d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player4Amount
+                                    Amount8e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player5Amount
+                                    Amount8f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player6Amount
+                                    Amount8g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player7Amount
+                                    Amount8h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player8Amount
+                                    Amount8i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player9Amount
+                                    Amount8j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player10Amount
                                     ' Row 9 reads offset 8. With a count of 9 it shows event 1.
                                     ' With 18 it shows event 10.
                                     If UpdateRowDisplayed - 8 > 0 Then
@@ -460,17 +460,17 @@ Partial Public Class Form1
                                             Amount9j.Visible = True
                                         End If
                                         Date9.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).EventDate)
-                                        Location9.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).EventLocation)
-                                        Amount9a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player1Amount)
-                                        Amount9b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player2Amount)
-                                        Amount9c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player3Amount)
-                                        Amount9d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player4Amount)
-                                        Amount9e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player5Amount)
-                                        Amount9f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player6Amount)
-                                        Amount9g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player7Amount)
-                                        Amount9h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player8Amount)
-                                        Amount9i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player9Amount)
-                                        Amount9j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player10Amount)
+                                        Location9.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).EventLocation
+                                        Amount9a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player1Amount
+                                        Amount9b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player2Amount
+                                        Amount9c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player3Amount
+                                        Amount9d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player4Amount
+                                        Amount9e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player5Amount
+                                        Amount9f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player6Amount
+                                        Amount9g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player7Amount
+                                        Amount9h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player8Amount
+                                        Amount9i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player9Amount
+                                        Amount9j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player10Amount
                                         ' Row 10 reads offset 9. With 10 it shows event 1. With 15
                                         ' it shows event 6.
                                         If UpdateRowDisplayed - 9 > 0 Then
@@ -507,17 +507,17 @@ Partial Public Class Form1
                                                 Amount10j.Visible = True
                                             End If
                                             Date10.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).EventDate)
-                                            Location10.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).EventLocation)
-                                            Amount10a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player1Amount)
-                                            Amount10b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player2Amount)
-                                            Amount10c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player3Amount)
-                                            Amount10d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player4Amount)
-                                            Amount10e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player5Amount)
-                                            Amount10f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player6Amount)
-                                            Amount10g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player7Amount)
-                                            Amount10h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player8Amount)
-                                            Amount10i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player9Amount)
-                                            Amount10j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player10Amount)
+                                            Location10.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).EventLocation
+                                            Amount10a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player1Amount
+                                            Amount10b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player2Amount
+                                            Amount10c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player3Amount
+                                            Amount10d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player4Amount
+                                            Amount10e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player5Amount
+                                            Amount10f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player6Amount
+                                            Amount10g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player7Amount
+                                            Amount10h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player8Amount
+                                            Amount10i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player9Amount
+                                            Amount10j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player10Amount
                                             ' Row 11 reads offset 10. A count of 11 puts event 1
                                             ' here, and the row 12 test fails because 11 - 11 = 0.
                                             If UpdateRowDisplayed - 10 > 0 Then
@@ -554,17 +554,17 @@ Partial Public Class Form1
                                                     Amount11j.Visible = True
                                                 End If
                                                 Date11.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).EventDate)
-                                                Location11.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).EventLocation)
-                                                Amount11a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player1Amount)
-                                                Amount11b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player2Amount)
-                                                Amount11c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player3Amount)
-                                                Amount11d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player4Amount)
-                                                Amount11e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player5Amount)
-                                                Amount11f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player6Amount)
-                                                Amount11g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player7Amount)
-                                                Amount11h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player8Amount)
-                                                Amount11i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player9Amount)
-                                                Amount11j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player10Amount)
+                                                Location11.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).EventLocation
+                                                Amount11a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player1Amount
+                                                Amount11b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player2Amount
+                                                Amount11c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player3Amount
+                                                Amount11d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player4Amount
+                                                Amount11e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player5Amount
+                                                Amount11f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player6Amount
+                                                Amount11g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player7Amount
+                                                Amount11h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player8Amount
+                                                Amount11i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player9Amount
+                                                Amount11j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player10Amount
                                                 ' Row 12 reads offset 11 and needs a count of at
                                                 ' least 12. With 25 this row shows event 14.
                                                 If UpdateRowDisplayed - 11 > 0 Then
@@ -601,17 +601,17 @@ Partial Public Class Form1
                                                         Amount12j.Visible = True
                                                     End If
                                                     Date12.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).EventDate)
-                                                    Location12.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).EventLocation)
-                                                    Amount12a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player1Amount)
-                                                    Amount12b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player2Amount)
-                                                    Amount12c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player3Amount)
-                                                    Amount12d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player4Amount)
-                                                    Amount12e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player5Amount)
-                                                    Amount12f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player6Amount)
-                                                    Amount12g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player7Amount)
-                                                    Amount12h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player8Amount)
-                                                    Amount12i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player9Amount)
-                                                    Amount12j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player10Amount)
+                                                    Location12.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).EventLocation
+                                                    Amount12a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player1Amount
+                                                    Amount12b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player2Amount
+                                                    Amount12c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player3Amount
+                                                    Amount12d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player4Amount
+                                                    Amount12e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player5Amount
+                                                    Amount12f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player6Amount
+                                                    Amount12g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player7Amount
+                                                    Amount12h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player8Amount
+                                                    Amount12i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player9Amount
+                                                    Amount12j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player10Amount
                                                     ' Row 13 reads offset 12. With 13 it shows event 1.
                                                     ' With 16 it shows event 4.
                                                     If UpdateRowDisplayed - 12 > 0 Then
@@ -648,17 +648,17 @@ Partial Public Class Form1
                                                             Amount13j.Visible = True
                                                         End If
                                                         Date13.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).EventDate)
-                                                        Location13.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).EventLocation)
-                                                        Amount13a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player1Amount)
-                                                        Amount13b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player2Amount)
-                                                        Amount13c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player3Amount)
-                                                        Amount13d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player4Amount)
-                                                        Amount13e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player5Amount)
-                                                        Amount13f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player6Amount)
-                                                        Amount13g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player7Amount)
-                                                        Amount13h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player8Amount)
-                                                        Amount13i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player9Amount)
-                                                        Amount13j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player10Amount)
+                                                        Location13.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).EventLocation
+                                                        Amount13a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player1Amount
+                                                        Amount13b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player2Amount
+                                                        Amount13c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player3Amount
+                                                        Amount13d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player4Amount
+                                                        Amount13e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player5Amount
+                                                        Amount13f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player6Amount
+                                                        Amount13g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player7Amount
+                                                        Amount13h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player8Amount
+                                                        Amount13i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player9Amount
+                                                        Amount13j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player10Amount
                                                         ' Row 14 reads offset 13. With 14 it shows event 1.
                                                         ' With 50 it shows event 37.
                                                         If UpdateRowDisplayed - 13 > 0 Then
@@ -695,17 +695,17 @@ Partial Public Class Form1
                                                                 Amount14j.Visible = True
                                                             End If
                                                             Date14.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).EventDate)
-                                                            Location14.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).EventLocation)
-                                                            Amount14a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player1Amount)
-                                                            Amount14b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player2Amount)
-                                                            Amount14c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player3Amount)
-                                                            Amount14d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player4Amount)
-                                                            Amount14e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player5Amount)
-                                                            Amount14f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player6Amount)
-                                                            Amount14g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player7Amount)
-                                                            Amount14h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player8Amount)
-                                                            Amount14i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player9Amount)
-                                                            Amount14j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player10Amount)
+                                                            Location14.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).EventLocation
+                                                            Amount14a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player1Amount
+                                                            Amount14b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player2Amount
+                                                            Amount14c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player3Amount
+                                                            Amount14d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player4Amount
+                                                            Amount14e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player5Amount
+                                                            Amount14f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player6Amount
+                                                            Amount14g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player7Amount
+                                                            Amount14h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player8Amount
+                                                            Amount14i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player9Amount
+                                                            Amount14j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player10Amount
                                                             ' Row 15 reads offset 14 and needs a count of at
                                                             ' least 15. With 17 it shows event 3.
                                                             If UpdateRowDisplayed - 14 > 0 Then
@@ -742,17 +742,17 @@ Partial Public Class Form1
                                                                     Amount15j.Visible = True
                                                                 End If
                                                                 Date15.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).EventDate)
-                                                                Location15.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).EventLocation)
-                                                                Amount15a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player1Amount)
-                                                                Amount15b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player2Amount)
-                                                                Amount15c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player3Amount)
-                                                                Amount15d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player4Amount)
-                                                                Amount15e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player5Amount)
-                                                                Amount15f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player6Amount)
-                                                                Amount15g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player7Amount)
-                                                                Amount15h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player8Amount)
-                                                                Amount15i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player9Amount)
-                                                                Amount15j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player10Amount)
+                                                                Location15.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).EventLocation
+                                                                Amount15a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player1Amount
+                                                                Amount15b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player2Amount
+                                                                Amount15c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player3Amount
+                                                                Amount15d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player4Amount
+                                                                Amount15e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player5Amount
+                                                                Amount15f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player6Amount
+                                                                Amount15g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player7Amount
+                                                                Amount15h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player8Amount
+                                                                Amount15i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player9Amount
+                                                                Amount15j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player10Amount
                                                                 ' Row 16 reads offset 15. With 16 it shows event 1.
                                                                 ' With 19 it shows event 4.
                                                                 If UpdateRowDisplayed - 15 > 0 Then
@@ -789,17 +789,17 @@ Partial Public Class Form1
                                                                         Amount16j.Visible = True
                                                                     End If
                                                                     Date16.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).EventDate)
-                                                                    Location16.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).EventLocation)
-                                                                    Amount16a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player1Amount)
-                                                                    Amount16b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player2Amount)
-                                                                    Amount16c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player3Amount)
-                                                                    Amount16d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player4Amount)
-                                                                    Amount16e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player5Amount)
-                                                                    Amount16f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player6Amount)
-                                                                    Amount16g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player7Amount)
-                                                                    Amount16h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player8Amount)
-                                                                    Amount16i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player9Amount)
-                                                                    Amount16j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player10Amount)
+                                                                    Location16.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).EventLocation
+                                                                    Amount16a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player1Amount
+                                                                    Amount16b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player2Amount
+                                                                    Amount16c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player3Amount
+                                                                    Amount16d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player4Amount
+                                                                    Amount16e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player5Amount
+                                                                    Amount16f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player6Amount
+                                                                    Amount16g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player7Amount
+                                                                    Amount16h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player8Amount
+                                                                    Amount16i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player9Amount
+                                                                    Amount16j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player10Amount
                                                                     ' Row 17 reads offset 16. With 17 it shows event 1,
                                                                     ' and only row 18 is left unfilled.
                                                                     If UpdateRowDisplayed - 16 > 0 Then
@@ -836,17 +836,17 @@ Partial Public Class Form1
                                                                             Amount17j.Visible = True
                                                                         End If
                                                                         Date17.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).EventDate)
-                                                                        Location17.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).EventLocation)
-                                                                        Amount17a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player1Amount)
-                                                                        Amount17b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player2Amount)
-                                                                        Amount17c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player3Amount)
-                                                                        Amount17d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player4Amount)
-                                                                        Amount17e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player5Amount)
-                                                                        Amount17f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player6Amount)
-                                                                        Amount17g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player7Amount)
-                                                                        Amount17h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player8Amount)
-                                                                        Amount17i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player9Amount)
-                                                                        Amount17j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player10Amount)
+                                                                        Location17.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).EventLocation
+                                                                        Amount17a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player1Amount
+                                                                        Amount17b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player2Amount
+                                                                        Amount17c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player3Amount
+                                                                        Amount17d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player4Amount
+                                                                        Amount17e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player5Amount
+                                                                        Amount17f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player6Amount
+                                                                        Amount17g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player7Amount
+                                                                        Amount17h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player8Amount
+                                                                        Amount17i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player9Amount
+                                                                        Amount17j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player10Amount
                                                                         ' Row 18 is the last row, reading offset 17, and it
                                                                         ' needs a count of at least 18. No test follows it.
                                                                         ' Any event with an index of UpdateRowDisplayed - 18
@@ -889,17 +889,17 @@ Partial Public Class Form1
                                                                             ' UpdateRowDisplayed = 18 it is event 1. With 40 it
                                                                             ' is event 23, the oldest of the eighteen on screen.
                                                                             Date18.Value = Convert.ToDateTime(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).EventDate)
-                                                                            Location18.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).EventLocation)
-                                                                            Amount18a.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player1Amount)
-                                                                            Amount18b.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player2Amount)
-                                                                            Amount18c.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player3Amount)
-                                                                            Amount18d.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player4Amount)
-                                                                            Amount18e.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player5Amount)
-                                                                            Amount18f.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player6Amount)
-                                                                            Amount18g.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player7Amount)
-                                                                            Amount18h.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player8Amount)
-                                                                            Amount18i.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player9Amount)
-                                                                            Amount18j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player10Amount)
+                                                                            Location18.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).EventLocation
+                                                                            Amount18a.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player1Amount
+                                                                            Amount18b.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player2Amount
+                                                                            Amount18c.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player3Amount
+                                                                            Amount18d.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player4Amount
+                                                                            Amount18e.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player5Amount
+                                                                            Amount18f.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player6Amount
+                                                                            Amount18g.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player7Amount
+                                                                            Amount18h.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player8Amount
+                                                                            Amount18i.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player9Amount
+                                                                            Amount18j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player10Amount
                                                                         End If
                                                                     End If
                                                                 End If

@@ -206,7 +206,7 @@ Partial Public Class Form1
         ' is still looked up for "-" and a bad row index still reaches the catch.
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player1Amount) <> Amount1a.Text And Amount1a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player1Amount <> Amount1a.Text And Amount1a.Text <> "-" Then
                 ' Equality is tested on the string form of the stored amount. Text that differs
                 ' from that string form counts as a change and is assigned again.
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player1Amount = Amount1a.Text
@@ -230,7 +230,7 @@ Partial Public Class Form1
     Private Sub Amount2a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount2a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player1Amount) <> Amount2a.Text And Amount2a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player1Amount <> Amount2a.Text And Amount2a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player1Amount = Amount2a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -249,7 +249,7 @@ Partial Public Class Form1
     Private Sub Amount3a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player1Amount) <> Amount3a.Text And Amount3a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player1Amount <> Amount3a.Text And Amount3a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player1Amount = Amount3a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -268,7 +268,7 @@ Partial Public Class Form1
     Private Sub Amount4a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player1Amount) <> Amount4a.Text And Amount4a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player1Amount <> Amount4a.Text And Amount4a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player1Amount = Amount4a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -287,7 +287,7 @@ Partial Public Class Form1
     Private Sub Amount5a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount5a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player1Amount) <> Amount5a.Text And Amount5a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player1Amount <> Amount5a.Text And Amount5a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player1Amount = Amount5a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -306,7 +306,7 @@ Partial Public Class Form1
     Private Sub Amount6a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player1Amount) <> Amount6a.Text And Amount6a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player1Amount <> Amount6a.Text And Amount6a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player1Amount = Amount6a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -325,7 +325,7 @@ Partial Public Class Form1
     Private Sub Amount7a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount7a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player1Amount) <> Amount7a.Text And Amount7a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player1Amount <> Amount7a.Text And Amount7a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player1Amount = Amount7a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -344,7 +344,7 @@ Partial Public Class Form1
     Private Sub Amount8a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount8a.TextChanged
         ' Get new value
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player1Amount) <> Amount8a.Text And Amount8a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player1Amount <> Amount8a.Text And Amount8a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player1Amount = Amount8a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -363,7 +363,7 @@ Partial Public Class Form1
     Private Sub Amount9a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount9a.TextChanged
         ' Get new value
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player1Amount) <> Amount9a.Text And Amount9a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player1Amount <> Amount9a.Text And Amount9a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player1Amount = Amount9a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -382,7 +382,7 @@ Partial Public Class Form1
     Private Sub Amount10a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount10a.TextChanged
         ' Get new value
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player1Amount) <> Amount10a.Text And Amount10a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player1Amount <> Amount10a.Text And Amount10a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player1Amount = Amount10a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -401,7 +401,7 @@ Partial Public Class Form1
     Private Sub Amount11a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player1Amount) <> Amount11a.Text And Amount11a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player1Amount <> Amount11a.Text And Amount11a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player1Amount = Amount11a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -420,7 +420,7 @@ Partial Public Class Form1
     Private Sub Amount12a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player1Amount) <> Amount12a.Text And Amount12a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player1Amount <> Amount12a.Text And Amount12a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player1Amount = Amount12a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -439,7 +439,7 @@ Partial Public Class Form1
     Private Sub Amount13a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount13a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player1Amount) <> Amount13a.Text And Amount13a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player1Amount <> Amount13a.Text And Amount13a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player1Amount = Amount13a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then
@@ -458,7 +458,7 @@ Partial Public Class Form1
     Private Sub Amount14a_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14a.TextChanged
         Try
             ' Get new value
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player1Amount) <> Amount14a.Text And Amount14a.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player1Amount <> Amount14a.Text And Amount14a.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player1Amount = Amount14a.Text
                 ChangeMade = True
                 If Not SaveDisabled And Not SaveAsNewButton.Visible Then

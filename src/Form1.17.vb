@@ -21,7 +21,7 @@ Partial Public Class Form1
             ' SaveButton. The test compares text, so a stored 5 against a typed "5.0" counts as
             ' different and goes on to the assignment. A lone "-" is also skipped, so the stored
             ' amount stays as it was while a negative number is being started.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player3Amount) = Amount1c.Text) Or (Amount1c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player3Amount = Amount1c.Text) Or (Amount1c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 ' The text is converted to the field's type here. If that fails, control jumps to
@@ -54,7 +54,7 @@ Partial Public Class Form1
         Try
             ' Box N writes event UpdateRowDisplayed - (N - 1). With UpdateRowDisplayed = 20,
             ' Amount2c writes event 19 and Amount10c writes event 11.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player3Amount) = Amount2c.Text) Or (Amount2c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player3Amount = Amount2c.Text) Or (Amount2c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player3Amount = Amount2c.Text
@@ -72,7 +72,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount3c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player3Amount) = Amount3c.Text) Or (Amount3c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player3Amount = Amount3c.Text) Or (Amount3c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player3Amount = Amount3c.Text
@@ -90,7 +90,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount4c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player3Amount) = Amount4c.Text) Or (Amount4c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player3Amount = Amount4c.Text) Or (Amount4c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player3Amount = Amount4c.Text
@@ -110,7 +110,7 @@ Partial Public Class Form1
         Try
             ' Amount5c is four rows below Amount1c. With UpdateRowDisplayed = 20, it edits event
             ' 16.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player3Amount) = Amount5c.Text) Or (Amount5c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player3Amount = Amount5c.Text) Or (Amount5c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player3Amount = Amount5c.Text
@@ -128,7 +128,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount6c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player3Amount) = Amount6c.Text) Or (Amount6c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player3Amount = Amount6c.Text) Or (Amount6c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player3Amount = Amount6c.Text
@@ -146,7 +146,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount7c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount7c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player3Amount) = Amount7c.Text) Or (Amount7c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player3Amount = Amount7c.Text) Or (Amount7c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player3Amount = Amount7c.Text
@@ -164,7 +164,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount8c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount8c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player3Amount) = Amount8c.Text) Or (Amount8c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player3Amount = Amount8c.Text) Or (Amount8c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player3Amount = Amount8c.Text
@@ -182,7 +182,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount9c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount9c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player3Amount) = Amount9c.Text) Or (Amount9c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player3Amount = Amount9c.Text) Or (Amount9c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player3Amount = Amount9c.Text
@@ -202,7 +202,7 @@ Partial Public Class Form1
         Try
             ' The offset is always one less than the box number, so Amount10c reaches back 9
             ' events.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player3Amount) = Amount10c.Text) Or (Amount10c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player3Amount = Amount10c.Text) Or (Amount10c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player3Amount = Amount10c.Text
@@ -220,7 +220,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount11c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player3Amount) = Amount11c.Text) Or (Amount11c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player3Amount = Amount11c.Text) Or (Amount11c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player3Amount = Amount11c.Text
@@ -238,7 +238,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount12c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player3Amount) = Amount12c.Text) Or (Amount12c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player3Amount = Amount12c.Text) Or (Amount12c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player3Amount = Amount12c.Text
@@ -256,7 +256,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount13c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount13c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player3Amount) = Amount13c.Text) Or (Amount13c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player3Amount = Amount13c.Text) Or (Amount13c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player3Amount = Amount13c.Text
@@ -274,7 +274,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount14c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player3Amount) = Amount14c.Text) Or (Amount14c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player3Amount = Amount14c.Text) Or (Amount14c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player3Amount = Amount14c.Text
@@ -292,7 +292,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount15c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount15c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player3Amount) = Amount15c.Text) Or (Amount15c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player3Amount = Amount15c.Text) Or (Amount15c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player3Amount = Amount15c.Text
@@ -310,7 +310,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount16c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount16c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player3Amount) = Amount16c.Text) Or (Amount16c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player3Amount = Amount16c.Text) Or (Amount16c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player3Amount = Amount16c.Text
@@ -328,7 +328,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount17c_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount17c.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player3Amount) = Amount17c.Text) Or (Amount17c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player3Amount = Amount17c.Text) Or (Amount17c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player3Amount = Amount17c.Text
@@ -348,7 +348,7 @@ Partial Public Class Form1
         Try
             ' Amount18c reaches 17 events back. Its index stays non-negative only while
             ' UpdateRowDisplayed is at least 17.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player3Amount) = Amount18c.Text) Or (Amount18c.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player3Amount = Amount18c.Text) Or (Amount18c.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player3Amount = Amount18c.Text
@@ -370,7 +370,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount1d_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount1d.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player4Amount) = Amount1d.Text) Or (Amount1d.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player4Amount = Amount1d.Text) Or (Amount1d.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player4Amount = Amount1d.Text
@@ -390,7 +390,7 @@ Partial Public Class Form1
         Try
             ' With UpdateRowDisplayed = 20, Amount2d writes Player4Amount of event 19, the same
             ' event as Amount2c.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player4Amount) = Amount2d.Text) Or (Amount2d.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player4Amount = Amount2d.Text) Or (Amount2d.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player4Amount = Amount2d.Text
@@ -408,7 +408,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount3d_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3d.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player4Amount) = Amount3d.Text) Or (Amount3d.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player4Amount = Amount3d.Text) Or (Amount3d.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player4Amount = Amount3d.Text
@@ -428,7 +428,7 @@ Partial Public Class Form1
         Try
             ' Amount4d reaches the furthest back of the d boxes. It needs UpdateRowDisplayed of at
             ' least 3 for a non-negative index.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player4Amount) = Amount4d.Text) Or (Amount4d.Text = "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player4Amount = Amount4d.Text) Or (Amount4d.Text = "-") Then
                 'Nothing to update, unless more than one amount column displayed
             Else
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player4Amount = Amount4d.Text

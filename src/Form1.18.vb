@@ -20,7 +20,7 @@ Partial Public Class Form1
             ' VB's And does not short-circuit, so the Events lookup runs even when the text is
             ' "-". An index outside Events therefore still throws and shows the invalid-amount
             ' message.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player4Amount) <> Amount5d.Text And Amount5d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player4Amount <> Amount5d.Text And Amount5d.Text <> "-" Then
                 ' For example, with UpdateRowDisplayed = 20, game 5 writes to Events(16).
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player4Amount = Amount5d.Text
                 ' ChangeMade is only ever set to True here, never cleared, so one real edit keeps
@@ -46,7 +46,7 @@ Partial Public Class Form1
         Try
             ' Game 6 is five events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(15).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player4Amount) <> Amount6d.Text And Amount6d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player4Amount <> Amount6d.Text And Amount6d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player4Amount = Amount6d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -62,7 +62,7 @@ Partial Public Class Form1
     Private Sub Amount7d_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount7d.TextChanged
         ' set potential change in player 4's 7th game for this event
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player4Amount) <> Amount7d.Text And Amount7d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player4Amount <> Amount7d.Text And Amount7d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player4Amount = Amount7d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -80,7 +80,7 @@ Partial Public Class Form1
         Try
             ' Game 8 is seven events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(13).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player4Amount) <> Amount8d.Text And Amount8d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player4Amount <> Amount8d.Text And Amount8d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player4Amount = Amount8d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -96,7 +96,7 @@ Partial Public Class Form1
     Private Sub Amount9d_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount9d.TextChanged
         ' set potential change in player 4's 9th game for this event
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player4Amount) <> Amount9d.Text And Amount9d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player4Amount <> Amount9d.Text And Amount9d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player4Amount = Amount9d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -114,7 +114,7 @@ Partial Public Class Form1
         Try
             ' Game 10 is nine events back, so UpdateRowDisplayed - 9 must be a valid index of
             ' Events. Otherwise the edit fails into the Catch.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player4Amount) <> Amount10d.Text And Amount10d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player4Amount <> Amount10d.Text And Amount10d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player4Amount = Amount10d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -130,7 +130,7 @@ Partial Public Class Form1
     Private Sub Amount11d_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount11d.TextChanged
         ' set potential change in player 4's 11th game for this event
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player4Amount) <> Amount11d.Text And Amount11d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player4Amount <> Amount11d.Text And Amount11d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player4Amount = Amount11d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -148,7 +148,7 @@ Partial Public Class Form1
         Try
             ' Game 12 is eleven events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(9).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player4Amount) <> Amount12d.Text And Amount12d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player4Amount <> Amount12d.Text And Amount12d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player4Amount = Amount12d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -164,7 +164,7 @@ Partial Public Class Form1
     Private Sub Amount13d_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount13d.TextChanged
         ' set potential change in player 4's 13th game for this event
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player4Amount) <> Amount13d.Text And Amount13d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player4Amount <> Amount13d.Text And Amount13d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player4Amount = Amount13d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -182,7 +182,7 @@ Partial Public Class Form1
         Try
             ' Game 14 is thirteen events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(7).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player4Amount) <> Amount14d.Text And Amount14d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player4Amount <> Amount14d.Text And Amount14d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player4Amount = Amount14d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -198,7 +198,7 @@ Partial Public Class Form1
     Private Sub Amount15d_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount15d.TextChanged
         ' set potential change in player 4's 15th game for this event
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player4Amount) <> Amount15d.Text And Amount15d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player4Amount <> Amount15d.Text And Amount15d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player4Amount = Amount15d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -216,7 +216,7 @@ Partial Public Class Form1
         Try
             ' Game 16 is fifteen events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(5).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player4Amount) <> Amount16d.Text And Amount16d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player4Amount <> Amount16d.Text And Amount16d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player4Amount = Amount16d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -232,7 +232,7 @@ Partial Public Class Form1
     Private Sub Amount17d_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount17d.TextChanged
         ' set potential change in player 4's 17th game for this event
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player4Amount) <> Amount17d.Text And Amount17d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player4Amount <> Amount17d.Text And Amount17d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player4Amount = Amount17d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -250,7 +250,7 @@ Partial Public Class Form1
         Try
             ' Game 18 reaches furthest back of all the boxes. UpdateRowDisplayed - 17 must still
             ' be a valid index of Events; with UpdateRowDisplayed = 20 it uses Events(3).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player4Amount) <> Amount18d.Text And Amount18d.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player4Amount <> Amount18d.Text And Amount18d.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player4Amount = Amount18d.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -268,7 +268,7 @@ Partial Public Class Form1
         Try
             ' Game 1 uses the displayed row itself with no offset. For the same event, player 5
             ' boxes write Player5Amount while player 4 boxes write Player4Amount.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player5Amount) <> Amount1e.Text And Amount1e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player5Amount <> Amount1e.Text And Amount1e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player5Amount = Amount1e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -286,7 +286,7 @@ Partial Public Class Form1
         Try
             ' Game 2 is one event back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(19).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player5Amount) <> Amount2e.Text And Amount2e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player5Amount <> Amount2e.Text And Amount2e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player5Amount = Amount2e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -304,7 +304,7 @@ Partial Public Class Form1
         Try
             ' Game 3 is two events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(18).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player5Amount) <> Amount3e.Text And Amount3e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player5Amount <> Amount3e.Text And Amount3e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player5Amount = Amount3e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -322,7 +322,7 @@ Partial Public Class Form1
         Try
             ' Game 4 is three events back. For example, with UpdateRowDisplayed = 20 it uses
             ' Events(17).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player5Amount) <> Amount4e.Text And Amount4e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player5Amount <> Amount4e.Text And Amount4e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player5Amount = Amount4e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -340,7 +340,7 @@ Partial Public Class Form1
         Try
             ' Game 5 uses the same offset as Amount5d, so both boxes address the same event, and
             ' each writes its own player's amount.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player5Amount) <> Amount5e.Text And Amount5e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player5Amount <> Amount5e.Text And Amount5e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player5Amount = Amount5e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -358,7 +358,7 @@ Partial Public Class Form1
         Try
             ' Game 6 shares its event with Amount6d. With UpdateRowDisplayed = 20 that is
             ' Events(15).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player5Amount) <> Amount6e.Text And Amount6e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player5Amount <> Amount6e.Text And Amount6e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player5Amount = Amount6e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -376,7 +376,7 @@ Partial Public Class Form1
         Try
             ' Game 7 shares its event with Amount7d. With UpdateRowDisplayed = 20 that is
             ' Events(14).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player5Amount) <> Amount7e.Text And Amount7e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player5Amount <> Amount7e.Text And Amount7e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player5Amount = Amount7e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then
@@ -394,7 +394,7 @@ Partial Public Class Form1
         Try
             ' Game 8 shares its event with Amount8d. With UpdateRowDisplayed = 20 that is
             ' Events(13).
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player5Amount) <> Amount8e.Text And Amount8e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player5Amount <> Amount8e.Text And Amount8e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player5Amount = Amount8e.Text
                 ChangeMade = True
                 If SaveDisabled = False And SaveAsNewButton.Visible = False Then

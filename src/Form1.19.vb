@@ -19,7 +19,7 @@ Partial Public Class Form1
             ' to the value it already holds leaves ChangeMade and the buttons alone. A lone "-" is
             ' skipped so that typing the sign of a negative amount doesn't raise the warning
             ' before the digits arrive. An empty box is not skipped and goes on to the assignment.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player5Amount) <> Amount9e.Text And Amount9e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player5Amount <> Amount9e.Text And Amount9e.Text <> "-" Then
                 ' With Option Strict Off, assigning the text converts it implicitly to the field's
                 ' type. Text that cannot convert throws here, before ChangeMade is set, so the
                 ' stored amount and the flag keep their earlier values.
@@ -46,7 +46,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount10e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount10e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player5Amount) <> Amount10e.Text And Amount10e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player5Amount <> Amount10e.Text And Amount10e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player5Amount = Amount10e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -63,7 +63,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount11e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player5Amount) <> Amount11e.Text And Amount11e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player5Amount <> Amount11e.Text And Amount11e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player5Amount = Amount11e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -80,7 +80,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount12e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player5Amount) <> Amount12e.Text And Amount12e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player5Amount <> Amount12e.Text And Amount12e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player5Amount = Amount12e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -97,7 +97,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount13e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount13e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player5Amount) <> Amount13e.Text And Amount13e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player5Amount <> Amount13e.Text And Amount13e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player5Amount = Amount13e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -114,7 +114,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount14e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player5Amount) <> Amount14e.Text And Amount14e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player5Amount <> Amount14e.Text And Amount14e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player5Amount = Amount14e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -131,7 +131,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount15e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount15e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player5Amount) <> Amount15e.Text And Amount15e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player5Amount <> Amount15e.Text And Amount15e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player5Amount = Amount15e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -148,7 +148,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount16e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount16e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player5Amount) <> Amount16e.Text And Amount16e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player5Amount <> Amount16e.Text And Amount16e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player5Amount = Amount16e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -165,7 +165,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount17e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount17e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player5Amount) <> Amount17e.Text And Amount17e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player5Amount <> Amount17e.Text And Amount17e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player5Amount = Amount17e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -184,7 +184,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount18e_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount18e.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player5Amount) <> Amount18e.Text And Amount18e.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player5Amount <> Amount18e.Text And Amount18e.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player5Amount = Amount18e.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -202,7 +202,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount1f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount1f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player6Amount) <> Amount1f.Text And Amount1f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player6Amount <> Amount1f.Text And Amount1f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player6Amount = Amount1f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -219,7 +219,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount2f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount2f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player6Amount) <> Amount2f.Text And Amount2f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player6Amount <> Amount2f.Text And Amount2f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player6Amount = Amount2f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -236,7 +236,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount3f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player6Amount) <> Amount3f.Text And Amount3f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player6Amount <> Amount3f.Text And Amount3f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player6Amount = Amount3f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -253,7 +253,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount4f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player6Amount) <> Amount4f.Text And Amount4f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player6Amount <> Amount4f.Text And Amount4f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player6Amount = Amount4f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -270,7 +270,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount5f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount5f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player6Amount) <> Amount5f.Text And Amount5f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player6Amount <> Amount5f.Text And Amount5f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player6Amount = Amount5f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -287,7 +287,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount6f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player6Amount) <> Amount6f.Text And Amount6f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player6Amount <> Amount6f.Text And Amount6f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player6Amount = Amount6f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -304,7 +304,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount7f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount7f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player6Amount) <> Amount7f.Text And Amount7f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player6Amount <> Amount7f.Text And Amount7f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player6Amount = Amount7f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -321,7 +321,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount8f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount8f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player6Amount) <> Amount8f.Text And Amount8f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player6Amount <> Amount8f.Text And Amount8f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player6Amount = Amount8f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -338,7 +338,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount9f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount9f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player6Amount) <> Amount9f.Text And Amount9f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player6Amount <> Amount9f.Text And Amount9f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player6Amount = Amount9f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -355,7 +355,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount10f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount10f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player6Amount) <> Amount10f.Text And Amount10f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player6Amount <> Amount10f.Text And Amount10f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player6Amount = Amount10f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -372,7 +372,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount11f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player6Amount) <> Amount11f.Text And Amount11f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player6Amount <> Amount11f.Text And Amount11f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player6Amount = Amount11f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then
@@ -389,7 +389,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount12f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player6Amount) <> Amount12f.Text And Amount12f.Text <> "-" Then
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player6Amount <> Amount12f.Text And Amount12f.Text <> "-" Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player6Amount = Amount12f.Text
                 ChangeMade = True
                 If SaveDisabled = False Then

@@ -20,7 +20,7 @@ Partial Public Class Form1
         Try
             ' TextChanged also fires when the box is filled from the stored data, so text that
             ' already matches the stored amount returns before anything is marked as changed.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player6Amount) = Amount13f.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player6Amount = Amount13f.Text Then Exit Sub
             ' A lone minus sign is neither stored nor warned about, so a negative amount can be
             ' typed one character at a time.
             If Amount13f.Text = "-" Then Exit Sub
@@ -50,7 +50,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount14f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player6Amount) = Amount14f.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player6Amount = Amount14f.Text Then Exit Sub
             If Amount14f.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player6Amount = Amount14f.Text
             ChangeMade = True
@@ -69,7 +69,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount15f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount15f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player6Amount) = Amount15f.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player6Amount = Amount15f.Text Then Exit Sub
             If Amount15f.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player6Amount = Amount15f.Text
             ChangeMade = True
@@ -88,7 +88,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount16f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount16f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player6Amount) = Amount16f.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player6Amount = Amount16f.Text Then Exit Sub
             If Amount16f.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player6Amount = Amount16f.Text
             ChangeMade = True
@@ -107,7 +107,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount17f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount17f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player6Amount) = Amount17f.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player6Amount = Amount17f.Text Then Exit Sub
             If Amount17f.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player6Amount = Amount17f.Text
             ChangeMade = True
@@ -126,7 +126,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount18f_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount18f.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player6Amount) = Amount18f.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player6Amount = Amount18f.Text Then Exit Sub
             If Amount18f.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player6Amount = Amount18f.Text
             ChangeMade = True
@@ -145,7 +145,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount1g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount1g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player7Amount) = Amount1g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player7Amount = Amount1g.Text Then Exit Sub
             If Amount1g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player7Amount = Amount1g.Text
             ChangeMade = True
@@ -164,7 +164,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount2g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount2g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player7Amount) = Amount2g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player7Amount = Amount2g.Text Then Exit Sub
             If Amount2g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player7Amount = Amount2g.Text
             ChangeMade = True
@@ -183,7 +183,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount3g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player7Amount) = Amount3g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player7Amount = Amount3g.Text Then Exit Sub
             If Amount3g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player7Amount = Amount3g.Text
             ChangeMade = True
@@ -202,7 +202,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount4g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player7Amount) = Amount4g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player7Amount = Amount4g.Text Then Exit Sub
             If Amount4g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player7Amount = Amount4g.Text
             ChangeMade = True
@@ -221,7 +221,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount5g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount5g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player7Amount) = Amount5g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player7Amount = Amount5g.Text Then Exit Sub
             If Amount5g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player7Amount = Amount5g.Text
             ChangeMade = True
@@ -240,7 +240,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount6g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player7Amount) = Amount6g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player7Amount = Amount6g.Text Then Exit Sub
             If Amount6g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player7Amount = Amount6g.Text
             ChangeMade = True
@@ -259,7 +259,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount7g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount7g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player7Amount) = Amount7g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player7Amount = Amount7g.Text Then Exit Sub
             If Amount7g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player7Amount = Amount7g.Text
             ChangeMade = True
@@ -278,7 +278,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount8g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount8g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player7Amount) = Amount8g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player7Amount = Amount8g.Text Then Exit Sub
             If Amount8g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player7Amount = Amount8g.Text
             ChangeMade = True
@@ -297,7 +297,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount9g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount9g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player7Amount) = Amount9g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player7Amount = Amount9g.Text Then Exit Sub
             If Amount9g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player7Amount = Amount9g.Text
             ChangeMade = True
@@ -316,7 +316,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount10g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount10g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player7Amount) = Amount10g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player7Amount = Amount10g.Text Then Exit Sub
             If Amount10g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player7Amount = Amount10g.Text
             ChangeMade = True
@@ -335,7 +335,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount11g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player7Amount) = Amount11g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player7Amount = Amount11g.Text Then Exit Sub
             If Amount11g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player7Amount = Amount11g.Text
             ChangeMade = True
@@ -354,7 +354,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount12g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player7Amount) = Amount12g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player7Amount = Amount12g.Text Then Exit Sub
             If Amount12g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player7Amount = Amount12g.Text
             ChangeMade = True
@@ -373,7 +373,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount13g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount13g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player7Amount) = Amount13g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player7Amount = Amount13g.Text Then Exit Sub
             If Amount13g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player7Amount = Amount13g.Text
             ChangeMade = True
@@ -392,7 +392,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount14g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player7Amount) = Amount14g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player7Amount = Amount14g.Text Then Exit Sub
             If Amount14g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player7Amount = Amount14g.Text
             ChangeMade = True
@@ -411,7 +411,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount15g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount15g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player7Amount) = Amount15g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player7Amount = Amount15g.Text Then Exit Sub
             If Amount15g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player7Amount = Amount15g.Text
             ChangeMade = True
@@ -430,7 +430,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount16g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount16g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player7Amount) = Amount16g.Text Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player7Amount = Amount16g.Text Then Exit Sub
             If Amount16g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player7Amount = Amount16g.Text
             ChangeMade = True

@@ -20,7 +20,7 @@ Partial Public Class Form1
             ' does not reach the assignment. Or evaluates both sides, so the event lookup always
             ' runs. For row 17 it needs UpdateRowDisplayed of at least 16 to give an index of zero
             ' or more.
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player7Amount) = Amount17g.Text Or Amount17g.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player7Amount = Amount17g.Text Or Amount17g.Text = "-" Then Exit Sub
             ' Any exception here skips the lines below, so ChangeMade and the save button stay as
             ' they were.
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player7Amount = Amount17g.Text
@@ -44,7 +44,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount18g_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount18g.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player7Amount) = Amount18g.Text Or Amount18g.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player7Amount = Amount18g.Text Or Amount18g.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player7Amount = Amount18g.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -59,7 +59,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount1h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount1h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player8Amount) = Amount1h.Text Or Amount1h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player8Amount = Amount1h.Text Or Amount1h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player8Amount = Amount1h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -74,7 +74,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount2h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount2h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player8Amount) = Amount2h.Text Or Amount2h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player8Amount = Amount2h.Text Or Amount2h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player8Amount = Amount2h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -86,7 +86,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount3h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player8Amount) = Amount3h.Text Or Amount3h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player8Amount = Amount3h.Text Or Amount3h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player8Amount = Amount3h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -98,7 +98,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount4h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player8Amount) = Amount4h.Text Or Amount4h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player8Amount = Amount4h.Text Or Amount4h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player8Amount = Amount4h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -110,7 +110,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount5h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount5h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player8Amount) = Amount5h.Text Or Amount5h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player8Amount = Amount5h.Text Or Amount5h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player8Amount = Amount5h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -125,7 +125,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount6h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player8Amount) = Amount6h.Text Or Amount6h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player8Amount = Amount6h.Text Or Amount6h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player8Amount = Amount6h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -137,7 +137,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount7h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount7h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player8Amount) = Amount7h.Text Or Amount7h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player8Amount = Amount7h.Text Or Amount7h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player8Amount = Amount7h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -149,7 +149,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount8h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount8h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player8Amount) = Amount8h.Text Or Amount8h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player8Amount = Amount8h.Text Or Amount8h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player8Amount = Amount8h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -161,7 +161,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount9h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount9h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player8Amount) = Amount9h.Text Or Amount9h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player8Amount = Amount9h.Text Or Amount9h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player8Amount = Amount9h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -173,7 +173,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount10h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount10h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player8Amount) = Amount10h.Text Or Amount10h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player8Amount = Amount10h.Text Or Amount10h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player8Amount = Amount10h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -188,7 +188,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount11h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player8Amount) = Amount11h.Text Or Amount11h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player8Amount = Amount11h.Text Or Amount11h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player8Amount = Amount11h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -200,7 +200,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount12h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player8Amount) = Amount12h.Text Or Amount12h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player8Amount = Amount12h.Text Or Amount12h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player8Amount = Amount12h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -212,7 +212,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount13h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount13h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player8Amount) = Amount13h.Text Or Amount13h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player8Amount = Amount13h.Text Or Amount13h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player8Amount = Amount13h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -224,7 +224,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount14h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player8Amount) = Amount14h.Text Or Amount14h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player8Amount = Amount14h.Text Or Amount14h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player8Amount = Amount14h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -236,7 +236,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount15h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount15h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player8Amount) = Amount15h.Text Or Amount15h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player8Amount = Amount15h.Text Or Amount15h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player8Amount = Amount15h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -248,7 +248,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount16h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount16h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player8Amount) = Amount16h.Text Or Amount16h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player8Amount = Amount16h.Text Or Amount16h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player8Amount = Amount16h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -263,7 +263,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount17h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount17h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player8Amount) = Amount17h.Text Or Amount17h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player8Amount = Amount17h.Text Or Amount17h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player8Amount = Amount17h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -278,7 +278,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount18h_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount18h.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player8Amount) = Amount18h.Text Or Amount18h.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player8Amount = Amount18h.Text Or Amount18h.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player8Amount = Amount18h.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -294,7 +294,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount1i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount1i.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player9Amount) = Amount1i.Text Or Amount1i.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player9Amount = Amount1i.Text Or Amount1i.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player9Amount = Amount1i.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub
@@ -309,7 +309,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount2i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount2i.TextChanged
         Try
-            If Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player9Amount) = Amount2i.Text Or Amount2i.Text = "-" Then Exit Sub
+            If Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player9Amount = Amount2i.Text Or Amount2i.Text = "-" Then Exit Sub
             Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player9Amount = Amount2i.Text
             ChangeMade = True
             If SaveDisabled Or SaveAsNewButton.Visible = True Then Exit Sub

@@ -26,7 +26,7 @@ Partial Public Class Form1
             ' user can begin a negative amount without a warning; the next keystroke, for example
             ' "-5", is stored. VB's And evaluates both sides, so the Events lookup runs even when
             ' the text is "-".
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player9Amount) <> Amount3i.Text) And (Amount3i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player9Amount <> Amount3i.Text) And (Amount3i.Text <> "-") Then
                 ' The text is assigned directly to the amount field. If this assignment raises,
                 ' control jumps to Catch before ChangeMade is set.
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player9Amount = Amount3i.Text
@@ -50,7 +50,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount4i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player9Amount) <> Amount4i.Text) And (Amount4i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player9Amount <> Amount4i.Text) And (Amount4i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player9Amount = Amount4i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -67,7 +67,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount5i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount5i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player9Amount) <> Amount5i.Text) And (Amount5i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player9Amount <> Amount5i.Text) And (Amount5i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player9Amount = Amount5i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -81,7 +81,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount6i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player9Amount) <> Amount6i.Text) And (Amount6i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player9Amount <> Amount6i.Text) And (Amount6i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player9Amount = Amount6i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -95,7 +95,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount7i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount7i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player9Amount) <> Amount7i.Text) And (Amount7i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player9Amount <> Amount7i.Text) And (Amount7i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player9Amount = Amount7i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -109,7 +109,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount8i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount8i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player9Amount) <> Amount8i.Text) And (Amount8i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player9Amount <> Amount8i.Text) And (Amount8i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player9Amount = Amount8i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -123,7 +123,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount9i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount9i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player9Amount) <> Amount9i.Text) And (Amount9i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player9Amount <> Amount9i.Text) And (Amount9i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player9Amount = Amount9i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -140,7 +140,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount10i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount10i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player9Amount) <> Amount10i.Text) And (Amount10i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player9Amount <> Amount10i.Text) And (Amount10i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player9Amount = Amount10i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -154,7 +154,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount11i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount11i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player9Amount) <> Amount11i.Text) And (Amount11i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player9Amount <> Amount11i.Text) And (Amount11i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player9Amount = Amount11i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -168,7 +168,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount12i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount12i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player9Amount) <> Amount12i.Text) And (Amount12i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player9Amount <> Amount12i.Text) And (Amount12i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player9Amount = Amount12i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -182,7 +182,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount13i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount13i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player9Amount) <> Amount13i.Text) And (Amount13i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player9Amount <> Amount13i.Text) And (Amount13i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player9Amount = Amount13i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -196,7 +196,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount14i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount14i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player9Amount) <> Amount14i.Text) And (Amount14i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player9Amount <> Amount14i.Text) And (Amount14i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player9Amount = Amount14i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -210,7 +210,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount15i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount15i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player9Amount) <> Amount15i.Text) And (Amount15i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player9Amount <> Amount15i.Text) And (Amount15i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player9Amount = Amount15i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -224,7 +224,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount16i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount16i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player9Amount) <> Amount16i.Text) And (Amount16i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player9Amount <> Amount16i.Text) And (Amount16i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player9Amount = Amount16i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -238,7 +238,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount17i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount17i.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player9Amount) <> Amount17i.Text) And (Amount17i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player9Amount <> Amount17i.Text) And (Amount17i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player9Amount = Amount17i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -258,7 +258,7 @@ Partial Public Class Form1
     Private Sub Amount18i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount18i.TextChanged
         Try
             ' Same compare-then-store rule as box 3; only the offset of 17 differs.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player9Amount) <> Amount18i.Text) And (Amount18i.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player9Amount <> Amount18i.Text) And (Amount18i.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player9Amount = Amount18i.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -280,7 +280,7 @@ Partial Public Class Form1
         Try
             ' An unchanged value or a lone "-" writes nothing, exactly as in the Player9Amount
             ' handlers.
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player10Amount) <> Amount1j.Text) And (Amount1j.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player10Amount <> Amount1j.Text) And (Amount1j.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed).Player10Amount = Amount1j.Text
                 ChangeMade = True
                 ' The same save-button rule applies here: the plain save button is shown only when
@@ -299,7 +299,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount2j_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount2j.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player10Amount) <> Amount2j.Text) And (Amount2j.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player10Amount <> Amount2j.Text) And (Amount2j.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 1).Player10Amount = Amount2j.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -313,7 +313,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount3j_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount3j.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player10Amount) <> Amount3j.Text) And (Amount3j.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player10Amount <> Amount3j.Text) And (Amount3j.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 2).Player10Amount = Amount3j.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -327,7 +327,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount4j_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount4j.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player10Amount) <> Amount4j.Text) And (Amount4j.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player10Amount <> Amount4j.Text) And (Amount4j.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 3).Player10Amount = Amount4j.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -341,7 +341,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Amount5j_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount5j.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player10Amount) <> Amount5j.Text) And (Amount5j.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player10Amount <> Amount5j.Text) And (Amount5j.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 4).Player10Amount = Amount5j.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then
@@ -359,7 +359,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Amount6j_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amount6j.TextChanged
         Try
-            If (Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player10Amount) <> Amount6j.Text) And (Amount6j.Text <> "-") Then
+            If (Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player10Amount <> Amount6j.Text) And (Amount6j.Text <> "-") Then
                 Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 5).Player10Amount = Amount6j.Text
                 ChangeMade = True
                 If (SaveDisabled = False) And (SaveAsNewButton.Visible = False) Then

@@ -35,7 +35,7 @@ Partial Public Class Form1
             ' matches the stored value, this exits so that loading a row does not flag a change.
             ' The check compares strings, so text that differs only in format, such as a leading
             ' zero, still counts as an edit.
-            If (Amount7j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player10Amount)) Then Exit Sub
+            If (Amount7j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 6).Player10Amount) Then Exit Sub
 
             ' A lone minus sign is where a negative entry starts. It is let through so that typing
             ' one does not raise the error message.
@@ -68,7 +68,7 @@ Partial Public Class Form1
 
             ' Same steps as Amount7j, one row back. With UpdateRowDisplayed = 20 this is
             ' Events(13).
-            If (Amount8j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player10Amount)) Then Exit Sub
+            If (Amount8j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 7).Player10Amount) Then Exit Sub
 
             If Amount8j.Text = "-" Then Exit Sub
 
@@ -89,7 +89,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(12).
-            If (Amount9j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player10Amount)) Then Exit Sub
+            If (Amount9j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 8).Player10Amount) Then Exit Sub
 
             If Amount9j.Text = "-" Then Exit Sub
 
@@ -110,7 +110,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(11).
-            If (Amount10j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player10Amount)) Then Exit Sub
+            If (Amount10j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 9).Player10Amount) Then Exit Sub
 
             If Amount10j.Text = "-" Then Exit Sub
 
@@ -131,7 +131,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(10).
-            If (Amount11j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player10Amount)) Then Exit Sub
+            If (Amount11j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 10).Player10Amount) Then Exit Sub
 
             If Amount11j.Text = "-" Then Exit Sub
 
@@ -152,7 +152,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(9).
-            If (Amount12j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player10Amount)) Then Exit Sub
+            If (Amount12j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 11).Player10Amount) Then Exit Sub
 
             If Amount12j.Text = "-" Then Exit Sub
 
@@ -173,7 +173,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(8).
-            If (Amount13j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player10Amount)) Then Exit Sub
+            If (Amount13j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 12).Player10Amount) Then Exit Sub
 
             If Amount13j.Text = "-" Then Exit Sub
 
@@ -194,7 +194,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(7).
-            If (Amount14j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player10Amount)) Then Exit Sub
+            If (Amount14j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 13).Player10Amount) Then Exit Sub
 
             If Amount14j.Text = "-" Then Exit Sub
 
@@ -215,7 +215,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(6).
-            If (Amount15j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player10Amount)) Then Exit Sub
+            If (Amount15j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 14).Player10Amount) Then Exit Sub
 
             If Amount15j.Text = "-" Then Exit Sub
 
@@ -236,7 +236,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(5).
-            If (Amount16j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player10Amount)) Then Exit Sub
+            If (Amount16j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 15).Player10Amount) Then Exit Sub
 
             If Amount16j.Text = "-" Then Exit Sub
 
@@ -257,7 +257,7 @@ Partial Public Class Form1
         Try
 
             ' With UpdateRowDisplayed = 20 this is Events(4).
-            If (Amount17j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player10Amount)) Then Exit Sub
+            If (Amount17j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 16).Player10Amount) Then Exit Sub
 
             If Amount17j.Text = "-" Then Exit Sub
 
@@ -280,7 +280,7 @@ Partial Public Class Form1
 
             ' This box reaches furthest back, 17 rows before UpdateRowDisplayed. For every box to
             ' hit a valid row, UpdateRowDisplayed - 17 must itself be a valid Events index.
-            If (Amount18j.Text = Convert.ToString(Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player10Amount)) Then Exit Sub
+            If (Amount18j.Text = Seasons(ActiveSeasonNo).Events(UpdateRowDisplayed - 17).Player10Amount) Then Exit Sub
 
             If Amount18j.Text = "-" Then Exit Sub
 

@@ -390,7 +390,7 @@ Partial Public Class Form1
                     GraphicsChart.DrawString(Seasons(ActiveSeasonNo).Events(RowCount).EventDate, ReportFont, FontBrush, 90, RowNo)
                     GraphicsChart.DrawString(Seasons(ActiveSeasonNo).Events(RowCount).EventLocation, ReportFont, FontBrush, 150, RowNo)
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player1 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player1Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player1Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player1Amount)
                         ' The red or black choice parses the raw amount again rather than testing
                         ' the formatted text, so it does not depend on how ChangeToCashFormat
                         ' writes the value.
@@ -401,7 +401,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player2 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player2Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player2Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player2Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player2Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 330 + 8, RowNo)
                         Else
@@ -409,7 +409,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player3 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player3Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player3Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player3Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player3Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 380 + 8, RowNo)
                         Else
@@ -417,7 +417,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player4 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player4Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player4Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player4Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player4Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 430 + 8, RowNo)
                         Else
@@ -425,7 +425,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player5 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player5Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player5Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player5Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player5Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 480 + 8, RowNo)
                         Else
@@ -433,7 +433,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player6 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player6Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player6Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player6Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player6Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 530 + 8, RowNo)
                         Else
@@ -441,7 +441,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player7 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player7Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player7Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player7Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player7Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 580 + 8, RowNo)
                         Else
@@ -449,7 +449,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player8 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player8Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player8Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player8Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player8Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 630 + 8, RowNo)
                         Else
@@ -457,7 +457,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player9 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player9Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player9Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player9Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player9Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 680 + 8, RowNo)
                         Else
@@ -465,7 +465,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If (Seasons(ActiveSeasonNo).PlayersNames.Player10 <> "" And Seasons(ActiveSeasonNo).Events(RowCount).Player10Amount <> "") Then
-                        AmountString = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(RowCount).Player10Amount))
+                        AmountString = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(RowCount).Player10Amount)
                         If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(RowCount).Player10Amount) < 0 Then
                             GraphicsChart.DrawString(AmountString, ReportFont, FontBrushRed, 730 + 8, RowNo)
                         Else

@@ -285,45 +285,45 @@ Partial Public Class Form1
                 'Check that all the scores are to be reported
                 'Drop down the Y Margin and print results for the next game
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player1 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount)
                     ' The colour is chosen from the parsed decimal value, not from the formatted
                     ' text, so ChangeToCashFormat does not affect which amounts turn red.
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player1Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 400 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 400, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player2 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player2Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 450 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 450, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player3 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player3Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 500 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 500, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player4 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player4Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 550 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 550, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player5 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player5Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 600 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 600, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player6 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player6Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 650 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 650, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player7 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player7Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 700 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 700, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player8 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player8Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 750 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 750, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player9 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player9Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 800 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 800, YMargin)
                 End If
                 If Not (Seasons(ActiveSeasonNo).PlayersNames.Player10 = "") And Not (Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount = "") Then
-                    CommentText1 = ChangeToCashFormat(Convert.ToString(Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount))
+                    CommentText1 = ChangeToCashFormat(Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount)
                     If Convert.ToDecimal(Seasons(ActiveSeasonNo).Events(TheEvent).Player10Amount) < 0 Then e.Graphics.DrawString(CommentText1, PersonFont, RedBrush, 850 + 8, YMargin) Else e.Graphics.DrawString(CommentText1, PersonFont, BlackBrush, 850, YMargin)
                 End If
                 ' Each event takes a 20-unit row, whether or not any amounts were drawn on it.
