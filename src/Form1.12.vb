@@ -6,6 +6,16 @@ Partial Public Class Form1
 #End Region
 
     ''' <summary>
+    ''' Loads the active season's logo file into LogoPicture and frees the image it replaces,
+    ''' whose file Image.FromFile keeps open. A missing or unreadable file throws to the caller.
+    ''' </summary>
+    Private Sub LoadLogo()
+        Dim OldLogo As Image = LogoPicture.Image
+        LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
+        If OldLogo IsNot Nothing Then OldLogo.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Shows the active season in update mode: the header, the player names, the scroll buttons and
     ''' the event rows.
     ''' </summary>
@@ -20,9 +30,7 @@ Partial Public Class Form1
             ' with an error.
             Try
                 LogoPicture.Visible = True
-                Dim OldLogo As Image = LogoPicture.Image
-                LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
             Catch
                 LogoPicture.Visible = False
             End Try
@@ -96,9 +104,7 @@ Partial Public Class Form1
         If Seasons(ActiveSeasonNo).LogoOnOff = "y" Then
             Try
                 LogoPicture.Visible = True
-                Dim OldLogo As Image = LogoPicture.Image
-                LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
             Catch
                 LogoPicture.Visible = False
             End Try

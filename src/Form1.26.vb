@@ -43,9 +43,7 @@ Partial Public Class Form1
                 ' Image.FromFile throws if the path is missing or is not an image. The Catch below
                 ' then takes over and no further pages print. The file is loaded again on every
                 ' page.
-                Dim OldLogo As Image = LogoPicture.Image
-                LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
                 ' The logo is stretched to a fixed 120 by 120 box whatever its own proportions.
                 e.Graphics.DrawImage(LogoPicture.Image, 505, 70, 120, 120)
             End If

@@ -1145,9 +1145,7 @@ Partial Public Class Form1
             ' is missing or is not an image, which ends the page in the Catch. The loaded image is
             ' also left in the form's LogoPicture control.
             If Seasons(ActiveSeasonNo).LogoOnOff = "y" Or Seasons(ActiveSeasonNo).LogoOnOff = "Y" Then
-                Dim OldLogo As Image = LogoPicture.Image
-                LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
                 e.Graphics.DrawImage(LogoPicture.Image, 505, 60, 120, 120)
             End If
 

@@ -1217,9 +1217,7 @@ Partial Public Class Form1
             If Seasons(ActiveSeasonNo).LogoOnOff = "y" Or Seasons(ActiveSeasonNo).LogoOnOff = "Y" Then
                 ' The loaded image is also assigned to the form's LogoPicture control, not just
                 ' drawn.
-                Dim OldLogo As System.Drawing.Image = LogoPicture.Image
-                LogoPicture.Image = System.Drawing.Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
                 e.Graphics.DrawImage(LogoPicture.Image, 505, 60, 120, 120)
             End If
             'draw amounts frame

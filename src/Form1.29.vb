@@ -1270,9 +1270,7 @@ Partial Public Class Form1
 				' The image is also assigned to the form's LogoPicture. A missing or unreadable
 				' file makes FromFile throw, which ends in the Catch message. Only "y" or "Y"
 				' turns the logo on.
-				Dim OldLogo As System.Drawing.Image = LogoPicture.Image
-				LogoPicture.Image = System.Drawing.Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-				If OldLogo IsNot Nothing Then OldLogo.Dispose()
+				LoadLogo()
 				e.Graphics.DrawImage(LogoPicture.Image, 505, 60, 120, 120)
 			End If
 

@@ -255,9 +255,7 @@ Partial Public Class Form1
             If Seasons(ActiveSeasonNo).LogoOnOff = "y" Or Seasons(ActiveSeasonNo).LogoOnOff = "Y" Then
                 ' The logo file is read each time the page prints. A missing or unreadable file
                 ' throws and ends the page in the Catch block.
-                Dim OldLogo As Image = LogoPicture.Image
-                LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
                 e.Graphics.DrawImage(LogoPicture.Image, 505, 60, 120, 120)
             End If
 

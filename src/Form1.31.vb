@@ -346,9 +346,7 @@ Partial Public Class Form1
             ' Image.FromFile keeps the file locked while the image is held. A missing or
             ' unreadable file throws into the Catch. The logo is scaled to 120 by 120.
             If Seasons(ActiveSeasonNo).LogoOnOff = "y" Or Seasons(ActiveSeasonNo).LogoOnOff = "Y" Then
-                Dim OldLogo As Image = LogoPicture.Image
-                LogoPicture.Image = Image.FromFile(Seasons(ActiveSeasonNo).LogoImage)
-                If OldLogo IsNot Nothing Then OldLogo.Dispose()
+                LoadLogo()
                 e.Graphics.DrawImage(LogoPicture.Image, 505, 60, 120, 120)
 
             End If
