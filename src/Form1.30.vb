@@ -165,11 +165,10 @@ Partial Public Class Form1
                     'Calculate the upper hinge
 
 
-                    j = j * 3
-                    ' j was tripled, so for 8 amounts the upper hinge is templist(6), the seventh
-                    ' value. j is at most a quarter of the count, so three times j stays below the
-                    ' count for any count of 7 or more. The index stays inside templist, and
-                    ' HingeUpper is never below HingeLower.
+                    j = ReportData(i).NoOfEvents - 1 - j
+                    ' The upper hinge mirrors the lower one from the top, so for 8 amounts it is
+                    ' templist(5), the third value from the top. The index stays inside templist,
+                    ' and HingeUpper is never below HingeLower.
                     ReportData(i).HingeUpper = (templist(j))
 
                     'First, calculate the Lower Fence

@@ -130,12 +130,12 @@ Partial Module ReportProcedures
                         DistributionArray(Counter).Median = ValuesArray(EndCounter)
                     End If
 
-                    ' Hinges are taken at a quarter and three quarters of the sorted list. For
-                    ' example, with 8 values EndCounter goes 4 to 2, giving the lower hinge at
-                    ' index 2 and the upper at index 6. Index 3*EndCounter stays below the count.
+                    ' Hinges are taken at a quarter of the sorted list from each end. For example,
+                    ' with 8 values EndCounter goes 4 to 2, giving the lower hinge at index 2 and
+                    ' the upper at index 8 - 1 - 2 = 5.
                     EndCounter = CInt(Int(EndCounter / 2))
                     DistributionArray(Counter).HingeLower = ValuesArray(EndCounter)
-                    EndCounter = CInt(EndCounter * 3)
+                    EndCounter = CInt(DistributionArray(Counter).NoOfEvents - 1 - EndCounter)
                     DistributionArray(Counter).HingeUpper = ValuesArray(EndCounter)
 
                     ' The fences sit 1.5 hinge spreads outside the hinges; hinges of 10 and 20

@@ -88,8 +88,15 @@ Public Class ReportTests
         Gui.Run(Sub()
                     Directory.SetCurrentDirectory(Gui.NewFolder())
                     Gui.WriteSeason(1, "Ann,Bob", Enumerable.Repeat("Pub,-20,20", 7).Concat({"Club,-5,5"}).ToArray())
-                    Dim Drawn = DrawnReport(Gui.StartProgram(Directory.GetCurrentDirectory()), 6)
+                    Gui.WriteSeason(2, "Cy", "G1,0", "G2,0", "G3,0", "G4,10", "G5,20", "G6,20", "G7,20")
+                    Dim Program = Gui.StartProgram(Directory.GetCurrentDirectory())
+                    Dim Drawn = DrawnReport(Program, 6)
                     Assert.Single(Gui.Seen)
+                    ' Cy's seven amounts have hinges 0 and 20 about a median of 10: the blue median
+                    ' bar halves the red box.
+                    Dim Box = Runs(Drawn, Color.Red).Single()
+                    Assert.InRange((Runs(Drawn, Color.Blue).Single().Top - Box.Top) / (Box.Bottom - Box.Top), 0.45, 0.55)
+                    Gui.Click(Program.DownArrow)
                     ' Each player's median is a blue bar, -20 below zero and 20 above; the outliers
                     ' -5 and 5 lie between their median and zero.
                     Dim Medians = Runs(Drawn, Color.Blue)
