@@ -360,6 +360,34 @@ Partial Public Class Form1
             e.Graphics.FillRectangle(BlackBrush, 940, 200, 2, 390)
             e.Graphics.FillRectangle(BlackBrush, 190, 590, 752, 2)
             e.Graphics.DrawString("Distribution Curve For All Players", BigDraw, BlackBrush, 445, 205)
+            m = 0
+
+            ' This packs players with a name into slots 1 to m, so the legend rows, the plot
+            ' loop over 1 to m and BrushArray(j) follow the same order.
+            For j = 1 To MaxPlayers
+
+                If data(j).PlayerName <> "" Then
+
+                    m = m + 1
+                    data(m).PlayerName = data(j).PlayerName
+                    For k = 0 To 9
+                        data(m).ClassIntervals(k) = data(j).ClassIntervals(k)
+                    Next k
+                    data(m).NoOfModes = data(j).NoOfModes
+                    ' The target slot's arrays were sized for a different player. Copying more
+                    ' modes than they hold would throw.
+                    If m <> j Then
+                        ReDim data(m).ModalAmounts(data(j).NoOfModes)
+                        ReDim data(m).ModalFrequencies(data(j).NoOfModes)
+                    End If
+                    For k = 0 To data(j).NoOfModes
+                        data(m).ModalAmounts(k) = data(j).ModalAmounts(k)
+                        data(m).ModalFrequencies(k) = data(j).ModalFrequencies(k)
+                    Next k
+                End If
+
+            Next j
+
             If m > 0 Then
 
                 e.Graphics.FillRectangle(RedBrush, 850, 217, 35, 2)
@@ -439,34 +467,6 @@ Partial Public Class Form1
                 ' Each band is 74 pixels wide from x 240. The ten ticks run from 240 to 906 and
                 ' bound nine gaps, which fill the 668-pixel axis line.
                 l = 74
-                m = 0
-
-                ' This packs players with a name into slots 1 to m, so the plot loop over 1 to m
-                ' and BrushArray(j) follow the legend order.
-                For j = 1 To MaxPlayers
-
-                    If data(j).PlayerName <> "" Then
-
-                        m = m + 1
-                        data(m).PlayerName = data(j).PlayerName
-                        For k = 0 To 9
-                            data(m).ClassIntervals(k) = data(j).ClassIntervals(k)
-                        Next k
-                        data(m).NoOfModes = data(j).NoOfModes
-                        ' The target slot's arrays were sized for a different player. Copying more
-                        ' modes than they hold would throw.
-                        If m <> j Then
-                            ReDim data(m).ModalAmounts(data(j).NoOfModes)
-                            ReDim data(m).ModalFrequencies(data(j).NoOfModes)
-                        End If
-                        For k = 0 To data(j).NoOfModes
-                            data(m).ModalAmounts(k) = data(j).ModalAmounts(k)
-                            data(m).ModalFrequencies(k) = data(j).ModalFrequencies(k)
-                        Next k
-                    End If
-
-                Next j
-
                 For j = 0 To 9
 
                     e.Graphics.FillRectangle(BlackBrush, XStart + (l * j), Ycom, 2, 5)

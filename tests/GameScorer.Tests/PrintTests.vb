@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports Game_Scorer
 
@@ -47,6 +48,50 @@ Public Class PrintTests
         Assert.Contains("Season 1", Poppler("pdftotext", Jobs(1), " -"))
         Assert.Contains("Box Plot Showing The Descriptive Statistics", Poppler("pdftotext", Jobs(2), " -"))
     End Sub
+
+    <Fact>
+    Public Sub PrintedBoxPlotAndCurvesFollowEachPlayerWhenTheFirstSlotIsEmpty()
+        Gui.Run(Sub()
+                    Directory.SetCurrentDirectory(Gui.NewFolder())
+                    ' Cy's seven amounts have hinges 0 and 20 about a median of 10.
+                    Gui.WriteSeason(1, ",Ann,Bob,Cy", "G1,,0,0,0", "G2,,0,0,0", "G3,,0,0,0", "G4,,0,0,10", "G5,,0,0,20", "G6,,0,0,20", "G7,,5,-5,20")
+                    Dim Program = Gui.StartProgram(Directory.GetCurrentDirectory())
+                    Gui.Click(Program.ReportsButton)
+                    For Report = 3 To 6
+                        Gui.Click(Program.RightArrow)
+                    Next
+                    Dim BoxPlot = PrintedPage(Program, Program.PrintReport6)
+                    Gui.Click(Program.RightArrow)
+                    Dim Curves = PrintedPage(Program, Program.PrintReport7)
+                    ' The median is a blue bar across the red box, which runs from hinge to hinge.
+                    Dim Plot = Enumerable.Range(250, 290)
+                    Dim Cy = Enumerable.Range(240, 670).Last(Function(X) Plot.Any(Function(Y) BoxPlot.GetPixel(X, Y).ToArgb() = Color.Blue.ToArgb())) - 5
+                    Dim Box = Plot.Where(Function(Y) BoxPlot.GetPixel(Cy, Y).ToArgb() = Color.Red.ToArgb()).ToList()
+                    Dim Median = Plot.First(Function(Y) BoxPlot.GetPixel(Cy, Y).ToArgb() = Color.Blue.ToArgb())
+                    Assert.InRange((Median - Box.Min()) / (Box.Max() - Box.Min()), 0.45, 0.55)
+                    ' The legend has a row for each of the three players, from Ann's red one down to Cy's.
+                    Assert.True(ShowsText(Curves, "Cy", New Font("Arial", 8), 885))
+                End Sub)
+    End Sub
+
+    ''' <summary>The page that Print makes of Document, drawn into a landscape picture instead of sent to the printer.</summary>
+    Private Function PrintedPage(ByVal Program As Form1, ByVal Document As Printing.PrintDocument) As Bitmap
+        Dim Pages As New PagePicture
+        Document.PrintController = Pages
+        Gui.Click(Program.PrintButton)
+        Return Pages.Page
+    End Function
+
+    ''' <summary>A printer that draws the page into a picture.</summary>
+    Private Class PagePicture
+        Inherits Printing.PrintController
+        Public ReadOnly Page As New Bitmap(1169, 827)
+        Public Overrides Function OnStartPage(ByVal Document As Printing.PrintDocument, ByVal e As Printing.PrintPageEventArgs) As Graphics
+            Dim Pen = Graphics.FromImage(Page)
+            Pen.Clear(Color.White)
+            Return Pen
+        End Function
+    End Class
 
     Private Function Poppler(ByVal Tool As String, ByVal Pdf As String, ByVal Rest As String) As String
         Dim Run = Process.Start(New ProcessStartInfo(Tool, """" & Pdf & """" & Rest) With {.UseShellExecute = False, .RedirectStandardOutput = True})
